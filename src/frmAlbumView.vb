@@ -124,6 +124,15 @@ Public Class frmAlbumView
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The number of .jpg files in the data folder, the progress bars' maximum.
+    ''' </summary>
+    Function JPGcount() As Integer
+        For Each t As String In IO.Directory.GetFiles(DataPfad)
+            If LCase(IO.Path.GetExtension(t)) = ".jpg" Then JPGcount += 1
+        Next
+    End Function
+
     Public Sub LoadDataTime()
         TreeView1.Nodes.Clear()
         GBbars.Visible = True

@@ -377,7 +377,7 @@ Public Class frmalbum
     ''' </summary>
     Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         txtdesc.Text = Sonderzeichen(txtdesc.Text)
-        FileCopy(txtdatei.Text, DataPfad & "\" & "00_" & cmbGRUPPE.Text & "" & "+" & CleanString(txtdesc.Text) & "" & "#" & txtlat.Text & "_" & txtLNG.Text & ".jpg")
+        FileCopy(txtdatei.Text, DataPfad & "\" & "00_" & cmbGRUPPE.Text & "" & "+" & CleanUTF(txtdesc.Text) & "" & "#" & txtlat.Text & "_" & txtLNG.Text & ".jpg")
         ' Reloads with the filter entry of the chosen group.
         LoadData("00_" & cmbGRUPPE.Text & ".gpx")
         GBadd.Visible = False
@@ -389,7 +389,7 @@ Public Class frmalbum
 
     Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Append)
-        Print(1, CleanString(InputBox("Neuen Gruppennamen angeben")) & vbCrLf)
+        Print(1, CleanUTF(InputBox("Neuen Gruppennamen angeben")) & vbCrLf)
         FileClose(1)
         cmbGRUPPE.Items.Clear()
         FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Input)
@@ -420,7 +420,7 @@ Public Class frmalbum
         Label8.Text = "Speichere Änderungen, bitte warten....."
         Label8.Refresh()
         GB2.Visible = False
-        Dim temp As String = cmbEDITGruppe.Text & "+" & CleanString(txtEDITkomentar.Text) & "#" & txtnewname.Text
+        Dim temp As String = cmbEDITGruppe.Text & "+" & CleanUTF(txtEDITkomentar.Text) & "#" & txtnewname.Text
         PictureBox1.Image = Nothing
         ' The photo is copied under its new name before the old file is removed.
         FileCopy(DataPfad & "\" & txtoldname.Text, DataPfad & "\" & temp)

@@ -232,6 +232,8 @@ Partial Public Class frmmain
                 Print(1, Now.ToString)
                 FileClose(1)
             End If
+            ' The chosen data folder gets the "Allgemein" folder that is used when no other is saved.
+            If Len(DataPfad) > 2 AndAlso Dir(DataPfad & "\Allgemein", FileAttribute.Directory) = "" Then MkDir(DataPfad & "\Allgemein")
 
             LöscheSichtbareMarkerToolStripMenuItem1.Enabled = False
 

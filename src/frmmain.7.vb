@@ -24,7 +24,6 @@ Partial Public Class frmmain
     ''' </summary>
     Private Sub NMEAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NMEAToolStripMenuItem.Click
         Try
-            Dim nmeainhalt(12) As String
             GR1.Plots(0).ClearData()
             GR1.Plots(1).ClearData()
             DG.Rows.Clear()
@@ -37,53 +36,18 @@ Partial Public Class frmmain
             Dim fname As String
             fname = OFD.FileName
 
-            Dim Inhtxt As String
-            Dim datum As String
-            Dim aktfile As String
-            Dim GPGGA As String
-            Dim RAWLat As String
-            Dim RAWLon As String
-            Dim GGALAT As String
-            Dim GGALon As String
             ' A cancelled dialog gives a short or empty name. Plots and grid are already cleared
             ' above, so cancelling still leaves an empty view.
             If Len(fname) < 3 Then Exit Sub
             ' File number 1 is also used by opental and SaveRoute, so none of these may run while
             ' another holds it open.
             FileOpen(1, fname, OpenMode.Input)
+            Dim zeilen As New List(Of String)
             Do While Not EOF(1)
-                Inhtxt = LineInput(1)
-                ' Split replaces the declared array with one sized to the line. A line with fewer
-                ' fields than an index used below throws and ends the whole import through the
-                ' handler.
-                nmeainhalt = Split(Inhtxt, ",")
-                If Trim(nmeainhalt(0)) = "$GPRMC" Then
-                    ' GPRMC field 9 holds the date as ddmmyy. It is rearranged to "20yy-mm-dd", so
-                    ' every year is taken as 20xx. GGA rows use the last RMC date seen; rows
-                    ' before the first RMC get an empty date part.
-                    datum = "20" & Mid(nmeainhalt(9), 5, 2) & "-" & Mid(nmeainhalt(9), 3, 2) & "-" & Mid(nmeainhalt(9), 1, 2)
-                End If
-                If Trim(nmeainhalt(0)) = "$GPGGA" Then
-                    ' GGA field 9 is the altitude. Val yields 0 for an empty or non-numeric field,
-                    ' and the number is stored back as text.
-                    GPGGA = Val(nmeainhalt(9))
-                    ' Latitude comes as ddmm.mmmm: two degree digits, then minutes. It is prefixed
-                    ' with the N/S field, e.g. "4807.038" with "N" gives "N 48° 07.038", which
-                    ' MakeGRADNORD then converts.
-                    RAWLat = nmeainhalt(3) & " " & Mid(nmeainhalt(2), 1, 2) & "° " & Mid(nmeainhalt(2), 3, 7)
-                    ' Longitude has three degree digits (dddmm.mmmm), e.g. "01131.000" with "E"
-                    ' gives "E 011° 31.000".
-                    RAWLon = nmeainhalt(5) & " " & Mid(nmeainhalt(4), 1, 3) & "° " & Mid(nmeainhalt(4), 4, 8)
-                    GGALAT = MakeGRADNORD(RAWLat)
-                    GGALon = MakeGRADWEst(RAWLon)
-                    ' GGA time is hhmmss.ss. Only hh:mm:ss is kept, so the fractional seconds are
-                    ' dropped.
-                    aktfile = Mid(nmeainhalt(1), 1, 2) & ":" & Mid(nmeainhalt(1), 3, 2) & ":" & Mid(nmeainhalt(1), 5, 2)
-                    DG.Rows.Add(datum & " " & aktfile, GGALAT, GGALon, GPGGA)
-                End If
-
+                zeilen.Add(LineInput(1))
             Loop
             FileClose(1)
+            ReadNMEA(zeilen)
             CalcGPX(True)
             AddTrackToMap()
             ReadCords()
@@ -92,6 +56,51 @@ Partial Public Class frmmain
         Catch ex As Exception
             MsgBox(Err.Description)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' $GPRMC/$GPGGA lines to grid rows; used by the NMEA import and by LoadData.
+    ''' </summary>
+    Public Sub ReadNMEA(ByVal zeilen As List(Of String))
+        Dim nmeainhalt(12) As String
+        Dim datum As String
+        Dim aktfile As String
+        Dim GPGGA As String
+        Dim RAWLat As String
+        Dim RAWLon As String
+        Dim GGALAT As String
+        Dim GGALon As String
+        For Each Inhtxt As String In zeilen
+            ' Split replaces the declared array with one sized to the line. A line with fewer
+            ' fields than an index used below throws and ends the whole import through the
+            ' handler.
+            nmeainhalt = Split(Inhtxt, ",")
+            If Trim(nmeainhalt(0)) = "$GPRMC" Then
+                ' GPRMC field 9 holds the date as ddmmyy. It is rearranged to "20yy-mm-dd", so
+                ' every year is taken as 20xx. GGA rows use the last RMC date seen; rows
+                ' before the first RMC get an empty date part.
+                datum = "20" & Mid(nmeainhalt(9), 5, 2) & "-" & Mid(nmeainhalt(9), 3, 2) & "-" & Mid(nmeainhalt(9), 1, 2)
+            End If
+            If Trim(nmeainhalt(0)) = "$GPGGA" Then
+                ' GGA field 9 is the altitude. Val yields 0 for an empty or non-numeric field,
+                ' and the number is stored back as text.
+                GPGGA = Val(nmeainhalt(9))
+                ' Latitude comes as ddmm.mmmm: two degree digits, then minutes. It is prefixed
+                ' with the N/S field, e.g. "4807.038" with "N" gives "N 48° 07.038", which
+                ' MakeGRADNORD then converts.
+                RAWLat = nmeainhalt(3) & " " & Mid(nmeainhalt(2), 1, 2) & "° " & Mid(nmeainhalt(2), 3, 7)
+                ' Longitude has three degree digits (dddmm.mmmm), e.g. "01131.000" with "E"
+                ' gives "E 011° 31.000".
+                RAWLon = nmeainhalt(5) & " " & Mid(nmeainhalt(4), 1, 3) & "° " & Mid(nmeainhalt(4), 4, 8)
+                GGALAT = MakeGRADNORD(RAWLat)
+                GGALon = MakeGRADWEst(RAWLon)
+                ' GGA time is hhmmss.ss. Only hh:mm:ss is kept, so the fractional seconds are
+                ' dropped.
+                aktfile = Mid(nmeainhalt(1), 1, 2) & ":" & Mid(nmeainhalt(1), 3, 2) & ":" & Mid(nmeainhalt(1), 5, 2)
+                DG.Rows.Add(datum & " " & aktfile, GGALAT, GGALon, GPGGA)
+            End If
+
+        Next
     End Sub
 
     Private Sub ÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÖffnenToolStripMenuItem.Click

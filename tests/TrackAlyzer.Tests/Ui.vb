@@ -1,0 +1,77 @@
+' Test helper: runs test code on one UI thread (My.Forms keeps one set of default forms per
+' thread, as the program has) and answers the program's modal message and input boxes.
+Imports System.Reflection
+Imports System.Threading
+
+Public Module Ui
+    Private Host As Control
+    Private ReadOnly Antworten As New Queue(Of String)
+    ''' <summary>The texts of the message boxes answered so far.</summary>
+    Public ReadOnly Meldungen As New List(Of String)
+
+    Public ReadOnly Property Main As TrackAlyzer.frmmain
+        Get
+            Return TrackAlyzer.My.MyProject.Forms.frmmain
+        End Get
+    End Property
+
+    ''' <summary>Runs the action on the UI thread; queued answers go to the dialogs it opens ("Ja", "Nein" or an input text).</summary>
+    Public Sub Run(action As Action, ParamArray answers As String())
+        SyncLock Antworten
+            If Host Is Nothing Then Start()
+            Antworten.Clear()
+            For Each a As String In answers
+                Antworten.Enqueue(a)
+            Next
+        End SyncLock
+        Dim fehler As Exception = Nothing
+        Host.Invoke(Sub()
+                        Try
+                            action()
+                        Catch ex As Exception
+                            fehler = ex
+                        End Try
+                    End Sub)
+        If fehler IsNot Nothing Then Throw New Exception(fehler.Message, fehler)
+    End Sub
+
+    Private Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                Host = New Control()
+                                Dim h As IntPtr = Host.Handle
+                                Dim timer As New Windows.Forms.Timer With {.Interval = 100}
+                                AddHandler timer.Tick, AddressOf Answer
+                                timer.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+            If Not f.Modal Then Continue For
+            Dim antwort As String = If(Antworten.Count > 0, Antworten.Dequeue(), "")
+            Dim textFeld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If textFeld IsNot Nothing Then Meldungen.Add(CStr(textFeld.GetValue(f)))
+            Dim ziel As DialogResult = If(antwort = "Nein", DialogResult.No, If(antwort = "Ja", DialogResult.Yes, DialogResult.OK))
+            For Each c As Control In Alle(f)
+                If TypeOf c Is TextBox AndAlso antwort <> "Ja" AndAlso antwort <> "Nein" Then c.Text = antwort
+            Next
+            f.DialogResult = ziel
+        Next
+    End Sub
+
+    Private Function Alle(c As Control) As List(Of Control)
+        Dim l As New List(Of Control)
+        For Each k As Control In c.Controls
+            l.Add(k)
+            l.AddRange(Alle(k))
+        Next
+        Return l
+    End Function
+End Module
