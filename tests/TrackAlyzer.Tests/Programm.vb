@@ -1,7 +1,7 @@
 ' Test helper: the program's start with a data folder of its own, and small track files.
 Imports System.Globalization
 
-Public Module Programm
+Friend Module Programm
     Public Daten As String
     Private Gestartet As Boolean
 

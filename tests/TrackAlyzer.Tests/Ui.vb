@@ -3,7 +3,7 @@
 Imports System.Reflection
 Imports System.Threading
 
-Public Module Ui
+Friend Module Ui
     Private Host As Control
     Private ReadOnly Antworten As New Queue(Of String)
     ''' <summary>The texts of the message boxes answered so far.</summary>
@@ -12,6 +12,13 @@ Public Module Ui
     Public ReadOnly Property Main As TrackAlyzer.frmmain
         Get
             Return TrackAlyzer.My.MyProject.Forms.frmmain
+        End Get
+    End Property
+
+    ''' <summary>The program's default form instances (My.Forms).</summary>
+    Public ReadOnly Property Formen As TrackAlyzer.My.MyProject.MyForms
+        Get
+            Return TrackAlyzer.My.MyProject.Forms
         End Get
     End Property
 
