@@ -1,7 +1,7 @@
 ' Stand-in for the gma.Drawing.ImageInfo EXIF reader, which no registry here serves. It holds only
 ' the members TrackAlyzer uses: the EXIF date (0x0132), camera make (0x010F) and model (0x0110),
-' read through System.Drawing; empty where a tag is missing. A file is read into memory first, so
-' it is not kept open.
+' read through System.Drawing; empty where a tag is missing. A file is read through a temporary
+' copy (GDI+ reads EXIF only from a file), so the photo itself is not kept open.
 Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Text
@@ -15,9 +15,12 @@ Namespace gma.Drawing.ImageInfo
         End Sub
 
         Public Sub New(fileName As String)
-            Using ms As New MemoryStream(File.ReadAllBytes(fileName)), img As Image = Image.FromStream(ms)
+            Dim kopie As String = Path.GetTempFileName()
+            File.WriteAllBytes(kopie, File.ReadAllBytes(fileName))
+            Using img As Image = Image.FromFile(kopie)
                 Read(img)
             End Using
+            File.Delete(kopie)
         End Sub
 
         Public Sub New(image As Image)
@@ -33,9 +36,8 @@ Namespace gma.Drawing.ImageInfo
         End Sub
 
         Private Function Tag(id As Integer) As String
-            Dim value As String = ""
-            mTags.TryGetValue(id, value)
-            Return value
+            If mTags.ContainsKey(id) Then Return mTags(id)
+            Return ""
         End Function
 
         ''' <summary>"yyyy:MM:dd HH:mm:ss"</summary>
