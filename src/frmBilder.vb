@@ -57,7 +57,7 @@ Public Class frmBilder
                     Debug.Print(CStr(DG.Item(0, i).Value))
                     If DG.Item(0, i).Value = "True" Then
                         DatumDiffBild = Date.Parse(DG.Item(2, i).Value)
-                        DatumDiffGPX = Date.Parse(frmmain.DG.Item(0, 1).Value)
+                        DatumDiffGPX = Date.Parse(frmmain.DG.Item(0, 0).Value)
 
                         ' DateDiff gives the point time minus the photo time in seconds, so a
                         ' positive value means the point is later.

@@ -14,4 +14,26 @@ Public Class FotoTests
         Assert.Equal("", ohne.DateTime)
         Assert.Equal("", ohne.EquipMake)
     End Sub
+
+    <Fact>
+    Public Sub FotoGehtAnDenErstenPunktAbSeinerZeit()
+        Starten()
+        Run(Sub()
+                Dim ordner As String = Path.Combine(Daten, "fotos")
+                Directory.CreateDirectory(ordner)
+                Jpeg(Path.Combine(ordner, "IMG1.jpg"), "2020:05:01 10:00:15")
+                Jpeg(Path.Combine(ordner, "IMG2.jpg"), "2020:05:01 10:00:05")
+                GpxLaden(GpxDatei(Path.Combine("Allgemein", "tour.gpx"), 5))
+                Dim bilder As frmBilder = Formen.frmBilder
+                bilder.Show()
+                Main.FOD.SelectedPath = ordner
+                bilder.Button1.PerformClick()
+                Assert.Contains("2020-05-01 10:00:15", {bilder.DG.Item(2, 0).Value, bilder.DG.Item(2, 1).Value})
+                bilder.Button2.PerformClick()
+                Assert.Equal("tour+IMG1#49!002_8!5.jpg", Main.DG.Item(12, 2).Value)
+                Assert.Equal("tour+IMG2#49!001_8!5.jpg", Main.DG.Item(12, 1).Value)
+                Assert.True(File.Exists(Path.Combine(Daten, "Allgemein", "tour+IMG1#49!002_8!5.jpg")))
+                bilder.Close()
+            End Sub, "", "Nein")
+    End Sub
 End Class
