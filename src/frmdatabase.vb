@@ -578,4 +578,37 @@ Public Class frmdatabase
         End Try
 
     End Sub
+
+    Private Sub CSVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CSVToolStripMenuItem.Click
+        frmmain.SFD.Filter = "CSV Datei|*.csv"
+        frmmain.SFD.ShowDialog()
+        If Len(frmmain.SFD.FileName) < 3 Then Exit Sub
+        SaveListCSV(frmmain.SFD.FileName)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the listed tracks, columns 1 to 12 with their headers, ";"-separated like SaveCSV.
+    ''' </summary>
+    Sub SaveListCSV(ByVal FName As String)
+        Dim str As String
+        Try
+            FileOpen(1, FName, OpenMode.Output)
+            For c As Integer = 1 To 12
+                str = str & dg.Columns(c).HeaderText & ";"
+            Next
+            Print(1, str & vbCrLf)
+            ' The last grid row is the empty new-row line.
+            For i As Integer = 0 To dg.Rows.Count - 2
+                str = ""
+                For c As Integer = 1 To 12
+                    str = str & dg.Item(c, i).Value & ";"
+                Next
+                Print(1, str & vbCrLf)
+            Next
+            FileClose(1)
+        Catch ex As Exception
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
+            FileClose(1)
+        End Try
+    End Sub
 End Class

@@ -496,7 +496,14 @@ schei:
     End Sub
 
     Private Sub TSMPcor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMPcor.Click
-
+        Dim Koord As String
+        Dim p2 As New GMap.NET.PointLatLng
+        ' The coordinate is asked for as in the toolbar's search and added as a map click adds it.
+        Koord = makeDP(InputBox("Koordinaten eingeben:" & vbNewLine & vbNewLine & "      N49 12.123 ; E007 59.222 ", "Streckenpunkt", "N49 12.123; E007 59.222 "))
+        p2.Lat = MakeZahl(MakeGRADNORD(Trim(Teil1(Koord, ";"))))
+        p2.Lng = MakeZahl(MakeGRADWEst(Trim(Teil2(Koord, ";"))))
+        TOP_TRACKS.Markers.Add(New GMap.NET.WindowsForms.Markers.GMarkerGoogle(p2, GMap.NET.WindowsForms.Markers.GMarkerGoogleType.green_pushpin))
+        DG.Rows.Add("00:00:00", p2.Lat, p2.Lng)
     End Sub
 
     ''' <summary>
