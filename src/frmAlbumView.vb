@@ -34,10 +34,10 @@ Public Class frmAlbumView
             GBbars.Visible = True
             ' The order fixes the icon indices used below: 0 folder, 1 photo, 2 selected photo, 3
             ' track.
-            myImageList.Images.Add(Image.FromFile(Application.StartupPath + "\folder.gif"))
-            myImageList.Images.Add(Image.FromFile(Application.StartupPath + "\bild.gif"))
-            myImageList.Images.Add(Image.FromFile(Application.StartupPath + "\select.gif"))
-            myImageList.Images.Add(Image.FromFile(Application.StartupPath + "\track.gif"))
+            myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "folder.gif")))
+            myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "bild.gif")))
+            myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "select.gif")))
+            myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "track.gif")))
             TreeView1.ImageList = myImageList
             Dim Number As Integer
 
@@ -137,9 +137,9 @@ Public Class frmAlbumView
         TreeView1.Nodes.Clear()
         GBbars.Visible = True
         pb1.Value = 0
-        myImageList.Images.Add(Image.FromFile(Application.StartupPath + "\folder.gif"))
-        myImageList.Images.Add(Image.FromFile(Application.StartupPath + "\bild.gif"))
-        myImageList.Images.Add(Image.FromFile(Application.StartupPath + "\select.gif"))
+        myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "folder.gif")))
+        myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "bild.gif")))
+        myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "select.gif")))
         TreeView1.ImageList = myImageList
         Dim AUFNAHMEZEIT As String
         Dim Number As Integer
@@ -289,7 +289,7 @@ Public Class frmAlbumView
                 frmmain.GMap1.Position = KOORD
                 frmmain.GMap1.Zoom = 15
                 frmmain.GMap1.Refresh()
-                Dim markergb As GMap.NET.WindowsForms.Markers.GMarkerGoogle = New GMap.NET.WindowsForms.Markers.GMarkerGoogle(KOORD, Bitmap.FromFile(Application.StartupPath + "\cam.png"))
+                Dim markergb As GMap.NET.WindowsForms.Markers.GMarkerGoogle = New GMap.NET.WindowsForms.Markers.GMarkerGoogle(KOORD, Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "cam.png")))
 
                 TOP_POI.Markers.Add(markergb)
             End If

@@ -202,7 +202,7 @@ Public Class frmalbum
         End If
 
 
-        Dim TOP_Marker As New GMap.NET.WindowsForms.Markers.GMarkerGoogle(P, Image.FromFile(Application.StartupPath & "\cam.png"))
+        Dim TOP_Marker As New GMap.NET.WindowsForms.Markers.GMarkerGoogle(P, Image.FromFile(IO.Path.Combine(Application.StartupPath, "cam.png")))
 
         TOP_Marker.ToolTipMode = MarkerTooltipMode.OnMouseOver
         TOP_Marker.ToolTipText = "Bild:" & Text

@@ -60,10 +60,10 @@ Public Class frmdatabase
         cmbTyp.Text = "Typ"
         ' The icon files are read from the start-up folder, so a missing file throws out of Load.
         readDataBase("*")
-        ToolStripButton4.Image = Image.FromFile(Application.StartupPath & "\schiff.ico")
-        ToolStripButton5.Image = Image.FromFile(Application.StartupPath & "\auto.ico")
-        ToolStripButton6.Image = Image.FromFile(Application.StartupPath & "\fuss.ico")
-        ToolStripButton11.Image = Image.FromFile(Application.StartupPath & "\rad.ico")
+        ToolStripButton4.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "schiff.ico"))
+        ToolStripButton5.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "auto.ico"))
+        ToolStripButton6.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "fuss.ico"))
+        ToolStripButton11.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "rad.ico"))
     End Sub
     ''' <summary>
     ''' Rebuilds the grid from the database file. IDtoDEL hides one track and only applies when
@@ -168,10 +168,10 @@ Public Class frmdatabase
             txtspeed.Text = dg.Item(11, dg.CurrentRow.Index).Value
             txtzeit.Text = dg.Item(12, dg.CurrentRow.Index).Value
             ' The type code picks the same icon file as the one used for the grid row.
-            If dg.Item(7, dg.CurrentRow.Index).Value = "a" Then pb.Load(Application.StartupPath & "\auto.ico")
-            If dg.Item(7, dg.CurrentRow.Index).Value = "f" Then pb.Load(Application.StartupPath & "\fuss.ico")
-            If dg.Item(7, dg.CurrentRow.Index).Value = "m" Then pb.Load(Application.StartupPath & "\schiff.ico")
-            If dg.Item(7, dg.CurrentRow.Index).Value = "r" Then pb.Load(Application.StartupPath & "\rad.ico")
+            If dg.Item(7, dg.CurrentRow.Index).Value = "a" Then pb.Load(IO.Path.Combine(Application.StartupPath, "auto.ico"))
+            If dg.Item(7, dg.CurrentRow.Index).Value = "f" Then pb.Load(IO.Path.Combine(Application.StartupPath, "fuss.ico"))
+            If dg.Item(7, dg.CurrentRow.Index).Value = "m" Then pb.Load(IO.Path.Combine(Application.StartupPath, "schiff.ico"))
+            If dg.Item(7, dg.CurrentRow.Index).Value = "r" Then pb.Load(IO.Path.Combine(Application.StartupPath, "rad.ico"))
         Catch ex As System.Exception
 
         End Try
@@ -551,7 +551,7 @@ Public Class frmdatabase
                         ' of 400.
                         frmmain.GMap1.Width = 400
                         frmmain.GMap1.Height = 400
-                        frmmain.GMap1.ToImage.Save(Pfad & "\MAP_" & CStr(Zaehler) & ".jpg", Imaging.ImageFormat.Jpeg)
+                        frmmain.GMap1.ToImage.Save(IO.Path.Combine(Pfad, "MAP_" & CStr(Zaehler) & ".jpg"), Imaging.ImageFormat.Jpeg)
 
 
                         Print(1, "<a href='" & mUrl & "' target='new'><img src='MAP_" & CStr(Zaehler) & ".jpg'></a>" & vbCrLf)

@@ -259,7 +259,7 @@ Partial Public Class frmmain
                     End If
 
                     If (.Name = "name") Then
-                        Inhalt3 = .ReadElementContentAsString
+                        Inhalt3 = Trim(.ReadElementContentAsString)
                         name = Inhalt3
                     End If
 

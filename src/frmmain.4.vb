@@ -236,9 +236,9 @@ Partial Public Class frmmain
 
                 ' A note containing "BILD" gets the camera icon.
                 If InStr(DG.Item(9, i).Value, "BILD") > 0 Then
-                    ppm = New Markers.GMarkerGoogle(p, Bitmap.FromFile(Application.StartupPath & "\cam.png"))
+                    ppm = New Markers.GMarkerGoogle(p, Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "cam.png")))
                 Else
-                    ppm = New Markers.GMarkerGoogle(p, Bitmap.FromFile(Application.StartupPath & "\desc.png"))
+                    ppm = New Markers.GMarkerGoogle(p, Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "desc.png")))
                 End If
                 ppm.ToolTipText = DG.Item(9, i).Value
                 ppm.ToolTip.Foreground = Brushes.RoyalBlue
