@@ -12,9 +12,8 @@ Public Class frmAlbumView
         Try
             For Each folder As String In IO.Directory.GetDirectories(My.Settings.Datapfad)
                 Dim m As String
-                ' Strips the parent path and every backslash to leave the bare folder name, e.g.
-                ' "C:\Data\Alps" with parent "C:\Data" gives "Alps".
-                m = Replace(Replace(folder, IO.Directory.GetParent(folder).ToString(), "", 1, -1, CompareMethod.Binary), "\", "", 1, -1, CompareMethod.Binary)
+                ' The bare folder name, e.g. "C:\Data\Alps" gives "Alps".
+                m = IO.Path.GetFileName(folder)
                 Me.cmbFOLDER.Items.Add(m)
             Next
         Catch ex As Exception

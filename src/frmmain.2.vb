@@ -241,8 +241,8 @@ Partial Public Class frmmain
             ' because it is the default used when no folder is saved.
             For Each foundFile As String In System.IO.Directory.GetDirectories(DataPfad)
                 Debug.Print(System.IO.Directory.GetParent(foundFile).ToString)
-                ' Removes the parent path and backslashes, so "D:\Tracks\Urlaub" gives "Urlaub".
-                st2 = Replace(Replace(foundFile, System.IO.Directory.GetParent(foundFile).ToString, ""), "\", "")
+                ' Keeps the last path part, so "D:\Tracks\Urlaub" gives "Urlaub".
+                st2 = System.IO.Path.GetFileName(foundFile)
                 If Not st2 = "Allgemein" Then HauptordnerToolStripMenuItem.DropDownItems.Add(st2, Nothing, AddressOf ext2)
 
 

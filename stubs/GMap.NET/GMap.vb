@@ -273,13 +273,17 @@ Namespace GMap.NET.WindowsForms
             End Get
         End Property
 
+        Private Structure WorldPoint
+            Public X, Y As Double
+        End Structure
+
         ''' <summary>Web Mercator: the world pixel of a coordinate at the current zoom.</summary>
-        Private Function ToWorld(p As PointLatLng) As PointF
+        Private Function ToWorld(p As PointLatLng) As WorldPoint
             Dim lat As Double = Math.Max(-MaxLat, Math.Min(MaxLat, p.Lat))
             Dim s As Double = Math.Sin(lat * Math.PI / 180)
             Dim x As Double = (p.Lng + 180) / 360 * MapSize
             Dim y As Double = (0.5 - Math.Log((1 + s) / (1 - s)) / (4 * Math.PI)) * MapSize
-            Return New PointF(CSng(x), CSng(y))
+            Return New WorldPoint With {.X = x, .Y = y}
         End Function
 
         Private Function FromWorld(x As Double, y As Double) As PointLatLng
@@ -290,13 +294,13 @@ Namespace GMap.NET.WindowsForms
         End Function
 
         Public Function FromLocalToLatLng(x As Integer, y As Integer) As PointLatLng
-            Dim c As PointF = ToWorld(mPosition)
+            Dim c As WorldPoint = ToWorld(mPosition)
             Return FromWorld(c.X + (x - Width / 2), c.Y + (y - Height / 2))
         End Function
 
         Private Function FromLatLngToLocal(p As PointLatLng) As Point
-            Dim c As PointF = ToWorld(mPosition)
-            Dim w As PointF = ToWorld(p)
+            Dim c As WorldPoint = ToWorld(mPosition)
+            Dim w As WorldPoint = ToWorld(p)
             Return New Point(CInt(w.X - c.X + Width / 2), CInt(w.Y - c.Y + Height / 2))
         End Function
 
@@ -312,13 +316,13 @@ Namespace GMap.NET.WindowsForms
             Dim z As Integer
             For z = MaxZoom To MinZoom Step -1
                 mZoom = z
-                Dim a As PointF = ToWorld(New PointLatLng(maxLat, minLng))
-                Dim b As PointF = ToWorld(New PointLatLng(minLat, maxLng))
+                Dim a As WorldPoint = ToWorld(New PointLatLng(maxLat, minLng))
+                Dim b As WorldPoint = ToWorld(New PointLatLng(minLat, maxLng))
                 If b.X - a.X <= Width AndAlso b.Y - a.Y <= Height Then Exit For
             Next
             mZoom = Math.Max(z, MinZoom)
-            Dim tl As PointF = ToWorld(New PointLatLng(maxLat, minLng))
-            Dim br As PointF = ToWorld(New PointLatLng(minLat, maxLng))
+            Dim tl As WorldPoint = ToWorld(New PointLatLng(maxLat, minLng))
+            Dim br As WorldPoint = ToWorld(New PointLatLng(minLat, maxLng))
             Position = FromWorld((tl.X + br.X) / 2, (tl.Y + br.Y) / 2)
         End Sub
 
@@ -373,7 +377,7 @@ Namespace GMap.NET.WindowsForms
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
             mMouse = e.Location
             If mDragging AndAlso e.Button = MouseButtons.Left Then
-                Dim c As PointF = ToWorld(mPosition)
+                Dim c As WorldPoint = ToWorld(mPosition)
                 mPosition = FromWorld(c.X - (e.X - mDragStart.X), c.Y - (e.Y - mDragStart.Y))
                 mDragStart = e.Location
             End If

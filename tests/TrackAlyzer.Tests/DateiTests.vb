@@ -1,0 +1,50 @@
+Imports TrackAlyzer
+
+Public Class DateiTests
+
+    <Fact>
+    Public Sub NmeaDateiImportieren()
+        Starten()
+        Run(Sub()
+                Dim datei As String = Path.Combine(Daten, "log.nmea")
+                File.WriteAllLines(datei, {"$GPRMC,100000,A,4900.000,N,00830.000,E,0.0,0.0,010520,,*00",
+                                           "$GPGGA,100000,4900.000,N,00830.000,E,1,08,0.9,100.0,M,46.9,M,,*47",
+                                           "$GPGGA,100010,4900.060,N,00830.000,E,1,08,0.9,101.0,M,46.9,M,,*47",
+                                           "$GPGGA,100020,4900.120,N,00830.000,E,1,08,0.9,102.0,M,46.9,M,,*47"})
+                Main.OFD.FileName = datei
+                Main.NMEAToolStripMenuItem.PerformClick()
+                Assert.Equal(3, Main.DG.Rows.Count - 1)
+                Assert.Equal("2020-05-01 10:00:20", Main.DG.Item(0, 2).Value)
+                Assert.Equal(0.2224, Trackalyzer_Values.Distance_TOTAL, 3)
+                Assert.Equal(3, Trackalyzer_Values.TOP_TRACKS.Routes(0).Points.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SpeichernUnterUndOeffnen()
+        Starten()
+        Run(Sub()
+                GpxLaden(GpxDatei("speichern.gpx", 4))
+                For Each endung As String In {"gpx", "tal", "csv"}
+                    Main.SFD.FileName = Path.Combine(Daten, "kopie." & endung)
+                    Main.SpeichernUnterToolStripMenuItem.PerformClick()
+                    Assert.Equal("Trackalyzer - " & Main.SFD.FileName, Main.Text)
+                Next
+                Assert.Contains("<trkpt lat='49.003' lon='8.5'>", File.ReadAllText(Path.Combine(Daten, "kopie.gpx")))
+                Assert.Equal(5, File.ReadAllLines(Path.Combine(Daten, "kopie.csv")).Length)
+                Main.NeuToolStripMenuItem.PerformClick()
+                Assert.Equal(0, Main.DG.Rows.Count - 1)
+                Assert.Equal(0, Trackalyzer_Values.TOP_TRACKS.Routes.Count)
+                Main.OFD.FileName = Path.Combine(Daten, "kopie.tal")
+                Main.ÖffnenToolStripMenuItem.PerformClick()
+                Assert.Equal(4, Main.DG.Rows.Count - 1)
+                Assert.Equal("49.003", Main.DG.Item(1, 3).Value)
+                Assert.Equal(0.3336, Trackalyzer_Values.Distance_TOTAL, 3)
+                ' Speichern overwrites the file in the title, here the .tal file.
+                Main.Text = "Trackalyzer - " & Path.Combine(Daten, "kopie.gpx")
+                Main.DG.Rows.RemoveAt(3)
+                Main.SpeichernToolStripMenuItem.PerformClick()
+                Assert.DoesNotContain("49.003", File.ReadAllText(Path.Combine(Daten, "kopie.gpx")))
+            End Sub, "", "", "", "", "Ja", "", "Ja")
+    End Sub
+End Class
