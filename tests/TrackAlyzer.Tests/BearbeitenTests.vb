@@ -1,0 +1,91 @@
+Imports System.Drawing
+Imports TrackAlyzer
+
+Public Class BearbeitenTests
+
+    Private Function Breite(zeile As Integer) As String
+        Return Format(CDbl(Trackalyzer_Functions.MakeZahl(Main.DG.Item(1, zeile).Value)), "0.000")
+    End Function
+
+    <Fact>
+    Public Sub TrackBearbeitungMitMarkerMenue()
+        Starten()
+        Run(Sub()
+                Dim foto As String = Jpeg(Path.Combine(Daten, "marker.jpg"))
+                GpxLaden(GpxDatei(Path.Combine("Allgemein", "edit.gpx"), 10))
+                Main.TSMPtrackStarten.PerformClick()
+                Formen.frmedit.cmbm.Text = "200"
+                Formen.frmedit.Button1.PerformClick()
+                ' Markers at the start, every 200 m (rows 2, 4, 6, 8) and at the end.
+                Assert.Equal(6, Trackalyzer_Values.TOP_EDIT.Markers.Count)
+                Assert.Equal("5", Trackalyzer_Values.TOP_EDIT.Markers(2).ToolTipText)
+                Trackalyzer_Values.CurrentMarkerId = 3
+                Main.TrackpunktLöschenToolStripMenuItem.PerformClick()
+                Assert.False(Trackalyzer_Values.TOP_EDIT.Markers(3).IsVisible)
+                Trackalyzer_Values.CurrentMarkerId = 2
+                Main.BeschreibungAngebenToolStripMenuItem.PerformClick()
+                Main.OFD.FileName = foto
+                Main.BildHinzufügenToolStripMenuItem.PerformClick()
+                Assert.Equal("edit+Gipfel_Kreuz#49!004_8!5.jpg", Main.DG.Item(12, 4).Value)
+                Assert.True(File.Exists(Path.Combine(Daten, "Allgemein", "edit+Gipfel_Kreuz#49!004_8!5.jpg")))
+                Trackalyzer_Values.CurrentMarkerId = 4
+                Main.GMap1.Size = New Size(400, 300)
+                Main.VerschiebenToolStripMenuItem.PerformClick()
+                MenueTests.Maus("OnMouseMove", 200, 150)
+                MenueTests.Maus("OnMouseClick", 200, 150)
+                Dim ziel As Double = Main.GMap1.Position.Lat
+                Assert.Equal(ziel, CDbl(Val(Main.DG.Item(1, 8).Value)), 6)
+                Trackalyzer_Values.CurrentMarkerId = 1
+                Main.LöscheTrackVorDiesemPunktToolStripMenuItem.PerformClick()
+                Main.TSMPTrackBeenden.PerformClick()
+                ' Kept: the marked rows 4, 8 and 9, minus those deleted.
+                Assert.Equal(3, Main.DG.Rows.Count - 1)
+                Assert.Equal("49,004", Breite(0))
+                Assert.Equal("Gipfel", Main.DG.Item(9, 0).Value)
+                Assert.Equal(Format(ziel, "0.000"), Breite(1))
+            End Sub, "Gipfel", "", "Gipfel Kreuz", "Ja")
+    End Sub
+
+    <Fact>
+    Public Sub LoescheTrackAbDiesemPunkt()
+        Starten()
+        Run(Sub()
+                GpxLaden(GpxDatei("ab.gpx", 10))
+                Main.TSMPtrackStarten.PerformClick()
+                Formen.frmedit.cmbm.Text = "200"
+                Formen.frmedit.Button1.PerformClick()
+                Trackalyzer_Values.CurrentMarkerId = 2
+                Main.LöscheTrackNachDiesemPunktToolStripMenuItem.PerformClick()
+                Main.TSMPTrackBeenden.PerformClick()
+                Assert.Equal(New List(Of String) From {"49,000", "49,002", "49,004"}, New List(Of String) From {Breite(0), Breite(1), Breite(2)})
+                Assert.Equal(3, Main.DG.Rows.Count - 1)
+            End Sub, "Ja")
+    End Sub
+
+    <Fact>
+    Public Sub RouteDurchKlicksAlsRteSpeichern()
+        Starten()
+        Run(Sub()
+                Main.NeueRouteToolStripMenuItem.PerformClick()
+                Main.GMap1.Size = New Size(400, 300)
+                Main.GMap1.Position = New GMap.NET.PointLatLng(49.0, 8.5)
+                Main.GMap1.Zoom = 15
+                For Each y As Integer In {150, 100, 50}
+                    Main.TSMPclick.PerformClick()
+                    MenueTests.Maus("OnMouseMove", 200, y)
+                    MenueTests.Maus("OnMouseClick", 200, y)
+                Next
+                Assert.Equal(3, Main.DG.Rows.Count - 1)
+                Assert.Equal(3, Trackalyzer_Values.TOP_TRACKS.Markers.Count)
+                Main.TSMPcreate.PerformClick()
+                Assert.False(Main.TSMPclick.Enabled)
+                Assert.Equal(3, Trackalyzer_Values.TOP_TRACKS.Routes(0).Points.Count)
+                Main.SFD.FileName = Path.Combine(Daten, "route.gpx")
+                Main.RouteSpeichernToolStripMenuItem.PerformClick()
+                Dim route As String = File.ReadAllText(Main.SFD.FileName)
+                Assert.Contains("<name>Runde</name>", route)
+                Assert.Equal(3, route.Split({"<rtept lat='"}, StringSplitOptions.None).Length - 1)
+                Assert.Contains("<rtept lat='49' lon='8.5'>", route)
+            End Sub, "", "Runde", "")
+    End Sub
+End Class
