@@ -69,4 +69,11 @@ Public Class frmAddRef
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' Mono's image cells paint Image values only, so the type icons are shown as bitmaps.
+    ''' </summary>
+    Private Sub dg_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dg.CellFormatting
+        If TypeOf e.Value Is Icon Then e.Value = CType(e.Value, Icon).ToBitmap()
+    End Sub
 End Class

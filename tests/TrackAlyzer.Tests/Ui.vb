@@ -39,7 +39,7 @@ Friend Module Ui
                             fehler = ex
                         End Try
                     End Sub)
-        If fehler IsNot Nothing Then Throw New Exception(fehler.Message, fehler)
+        If fehler IsNot Nothing Then Throw New Exception(fehler.Message & " | Meldungen: " & String.Join(" / ", Meldungen), fehler)
     End Sub
 
     Private Sub Start()
