@@ -30,10 +30,17 @@ Public Class FotoTests
                 bilder.Button1.PerformClick()
                 Assert.Contains("2020-05-01 10:00:15", {bilder.DG.Item(2, 0).Value, bilder.DG.Item(2, 1).Value})
                 bilder.Button2.PerformClick()
-                Assert.Equal("tour+IMG1#49!002_8!5.jpg", Main.DG.Item(12, 2).Value)
-                Assert.Equal("tour+IMG2#49!001_8!5.jpg", Main.DG.Item(12, 1).Value)
+                ' Each photo is named after the first point at or after its time: 10:00:15 is row 2, 10:00:05 row 1.
                 Assert.True(File.Exists(Path.Combine(Daten, "Allgemein", "tour+IMG1#49!002_8!5.jpg")))
-                bilder.Close()
-            End Sub, "", "Nein")
+                Assert.True(File.Exists(Path.Combine(Daten, "Allgemein", "tour+IMG2#49!001_8!5.jpg")))
+                ' Saved and read back, the photo waypoint's marker opens the photo.
+                Dim marker As GMap.NET.WindowsForms.GMapMarker = Trackalyzer_Values.TOP_POI.Markers.First(Function(m) m.ToolTipText = "BILD:tour+IMG1#49!002_8!5.jpg")
+                Main.GMap1.Size = New Drawing.Size(400, 300)
+                Main.GMap1.Position = marker.Position
+                MenueTests.Maus("OnMouseClick", 200, 150)
+                Assert.True(File.Exists(Formen.frmBild.PictureBox1.ImageLocation))
+                Assert.Equal("IMG1", Formen.frmBild.Text)
+                Formen.frmBild.Close()
+            End Sub, "", "Ja", "Ja", "")
     End Sub
 End Class

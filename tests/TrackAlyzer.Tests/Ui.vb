@@ -6,6 +6,7 @@ Imports System.Threading
 Friend Module Ui
     Private Host As Control
     Private ReadOnly Antworten As New Queue(Of String)
+    Private ReadOnly Beantwortet As New Dictionary(Of Form, Date)
     ''' <summary>The texts of the message boxes answered so far.</summary>
     Public ReadOnly Meldungen As New List(Of String)
 
@@ -60,8 +61,10 @@ Friend Module Ui
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)
+        ' A dialog is answered once while it closes; file dialogs show the same form again.
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
-            If Not f.Modal Then Continue For
+            If Not f.Modal OrElse (Beantwortet.ContainsKey(f) AndAlso Now < Beantwortet(f).AddSeconds(0.5)) Then Continue For
+            Beantwortet(f) = Now
             Dim antwort As String = If(Antworten.Count > 0, Antworten.Dequeue(), "")
             Dim textFeld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If textFeld IsNot Nothing Then Meldungen.Add(CStr(textFeld.GetValue(f)))
