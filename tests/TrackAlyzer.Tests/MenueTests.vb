@@ -112,4 +112,36 @@ Public Class MenueTests
                 Assert.Equal("Trackpunkte:", Main.dg2.Item(0, 3).Value)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SetupSkyTraqStartetGpsViewer()
+        Starten()
+        Run(Sub() Main.SetupToolStripMenuItem.PerformClick())
+        Dim gestartet As Process = Nothing
+        For versuch As Integer = 1 To 50
+            For Each p As Process In Process.GetProcesses()
+                Try
+                    If File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("GPS Viewer.exe") Then gestartet = p
+                Catch ex As Exception
+                End Try
+            Next
+            If gestartet IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.NotNull(gestartet)
+        gestartet.Kill()
+    End Sub
+
+    <Fact>
+    Public Sub KartentypWaehlen()
+        Starten()
+        Run(Sub()
+                Main.MmmToolStripMenuItem.PerformClick()
+                Assert.Same(GMap.NET.MapProviders.BingHybridMapProvider.Instance, Main.GMap1.MapProvider)
+                Main.GoogleToolStripMenuItem.PerformClick()
+                Assert.Same(GMap.NET.MapProviders.GoogleMapProvider.Instance, Main.GMap1.MapProvider)
+                Main.OSMToolStripMenuItem.PerformClick()
+                Assert.Same(GMap.NET.MapProviders.OpenCycleMapProvider.Instance, Main.GMap1.MapProvider)
+            End Sub)
+    End Sub
 End Class
