@@ -45,6 +45,7 @@ Public Class frmedit
             LRef.Lat = MakeZahl(frmmain.DG.Item(1, 0).Value)
             LRef.Lng = MakeZahl(frmmain.DG.Item(2, 0).Value)
             marker = New GMap.NET.WindowsForms.Markers.GMarkerGoogle(RefPoint, GMarkerGoogleType.blue_small)
+            marker.Position = LRef
             marker.ToolTipText = "0"
             ' Column 10 holds the marker number: 0 for the start, otherwise row index + 1.
             frmmain.DG.Item(10, 0).Value = 0

@@ -117,7 +117,7 @@ Namespace GMap.NET.WindowsForms
         Public Property Overlay As GMapOverlay
 
         Private Sub Changed()
-            If Overlay IsNot Nothing AndAlso Overlay.Control IsNot Nothing Then Overlay.Control.Invalidate()
+            If Overlay IsNot Nothing Then Overlay.Repaint()
         End Sub
 
         ''' <summary>Draws the marker centred on pt.</summary>

@@ -19,6 +19,7 @@ Public Class BearbeitenTests
                 ' Markers at the start, every 200 m (rows 2, 4, 6, 8) and at the end.
                 Assert.Equal(6, Trackalyzer_Values.TOP_EDIT.Markers.Count)
                 Assert.Equal("5", Trackalyzer_Values.TOP_EDIT.Markers(2).ToolTipText)
+                Assert.Equal(49.0, Trackalyzer_Values.TOP_EDIT.Markers(0).Position.Lat, 6)
                 Trackalyzer_Values.CurrentMarkerId = 3
                 Main.TrackpunktLöschenToolStripMenuItem.PerformClick()
                 Assert.False(Trackalyzer_Values.TOP_EDIT.Markers(3).IsVisible)
