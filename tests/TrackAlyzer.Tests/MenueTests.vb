@@ -27,7 +27,15 @@ Public Class MenueTests
                 Assert.Equal(Daten & "\Allgemein\TrackDataBase.xml", Trackalyzer_Values.Databasefile)
                 Main.NeuToolStripMenuItem2.PerformClick()
                 Assert.True(Directory.Exists(Path.Combine(Daten, "Neu1")))
-            End Sub, "", "", "Neu1")
+                ' Datenpfad Einstellen saves the folder for the next start and makes its "Allgemein".
+                Main.FOD.SelectedPath = Path.Combine(Daten, "Neu1")
+                Main.DatenpfadEinstellenToolStripMenuItem.PerformClick()
+                Assert.True(Directory.Exists(Path.Combine(Daten, "Neu1", "Allgemein")))
+                Assert.Equal(Path.Combine(Daten, "Neu1"), TrackAlyzer.My.MySettings.Default.Datapfad)
+                TrackAlyzer.My.MySettings.Default.Datapfad = Daten
+                TrackAlyzer.My.MySettings.Default.Save()
+                Main.AllgemeinToolStripMenuItem.PerformClick()
+            End Sub, "", "", "Neu1", "", "", "")
     End Sub
 
     <Fact>
