@@ -51,8 +51,11 @@ Public Class frmAlbumView
             pb1.Refresh()
             pb2.Refresh()
             ' First pass builds only the group nodes; the second pass hangs each photo under the
-            ' node whose text equals its group prefix.
-            For Each t As String In IO.Directory.GetFiles(DataPfad)
+            ' node whose text equals its group prefix. The first pass needs the files sorted by
+            ' name, so that the photos of a group follow each other.
+            Dim Dateien As String() = IO.Directory.GetFiles(DataPfad)
+            Array.Sort(Dateien, StringComparer.Ordinal)
+            For Each t As String In Dateien
                 If LCase(IO.Path.GetExtension(t)) = ".jpg" Then
                     pb2.Value = pb2.Value + 1
                     pb2.Refresh()

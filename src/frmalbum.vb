@@ -125,7 +125,9 @@ Public Class frmalbum
 
         ' Errors are skipped, for example when no row is current.
         On Error Resume Next
-        PictureBox1.ImageLocation = DataPfad & "\" & DG.Item(1, DG.CurrentRow.Index).Value
+        ' Set once per picture: a click on the name also enters the cell, and setting the location
+        ' again while Mono loads it cancels the load.
+        If PictureBox1.ImageLocation <> DataPfad & "\" & DG.Item(1, DG.CurrentRow.Index).Value Then PictureBox1.ImageLocation = DataPfad & "\" & DG.Item(1, DG.CurrentRow.Index).Value
         PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
 
         TOP_POI.Markers.Clear()
@@ -288,12 +290,16 @@ Public Class frmalbum
             Dim longitude As Double
             ' EXIF GPS tags 1 to 4 are latitude ref, latitude, longitude ref and longitude. A
             ' missing tag throws, which ends in the "no geodata" message.
+            ' Mono's libgdiplus hands the values over in the photo's byte order ("MM" is big-endian),
+            ' GDI+ on Windows in the machine's.
+            Dim Kopf As String = System.Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(Datei))
+            Dim MM As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Mid(Kopf, InStr(Kopf, "Exif" & Chr(0) & Chr(0)) + 6, 2) = "MM"
             propItemLatRef = PICTURE_in_image.GetPropertyItem(1)
             propItemLat = PICTURE_in_image.GetPropertyItem(2)
-            latitude = Val(ExifGpsToFloat(propItemLatRef, propItemLat))
+            latitude = Val(ExifGpsToFloat(propItemLatRef, propItemLat, MM))
             propItemLongRef = PICTURE_in_image.GetPropertyItem(3)
             propItemLong = PICTURE_in_image.GetPropertyItem(4)
-            longitude = Val(ExifGpsToFloat(propItemLongRef, propItemLong))
+            longitude = Val(ExifGpsToFloat(propItemLongRef, propItemLong, MM))
 
             ' Str always writes "." with a leading space for positive values. Both separators
             ' become "!" for the file name.
@@ -323,11 +329,16 @@ Public Class frmalbum
     ''' <summary>
     ''' The value holds three rationals (degrees, minutes, seconds), each made of two UInt32 values.
     ''' Example: 47/1, 30/1, 36/1 gives 47 + 0.5 + 0.01 = 47.51. A zero denominator gives Infinity
-    ''' or NaN rather than an exception.
+    ''' or NaN rather than an exception. With MM the values come big-endian and are turned first.
     ''' </summary>
-    Private Function ExifGpsToFloat(ByVal propItemRef As System.Drawing.Imaging.PropertyItem, ByVal propItem As System.Drawing.Imaging.PropertyItem) As Single
+    Private Function ExifGpsToFloat(ByVal propItemRef As System.Drawing.Imaging.PropertyItem, ByVal propItem As System.Drawing.Imaging.PropertyItem, ByVal MM As Boolean) As Single
         Dim numerator As UInt32
         Dim denominator As UInt32
+        If MM Then
+            For k As Integer = 0 To 20 Step 4
+                Array.Reverse(propItem.Value, k, 4)
+            Next
+        End If
         numerator = System.BitConverter.ToUInt32(propItem.Value, 0)
         denominator = System.BitConverter.ToUInt32(propItem.Value, 4)
         Dim degreesSingle As Single = CType(numerator, Single) / CType(denominator, Single)

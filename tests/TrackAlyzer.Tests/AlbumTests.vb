@@ -53,16 +53,44 @@ Public Class AlbumTests
     End Sub
 
     <Fact>
+    Public Sub GpsPositionInBeidenBytefolgen()
+        Starten()
+        Run(Sub()
+                Main.AlbumÖffnenToolStripMenuItem.PerformClick()
+                Dim album As frmalbum = Formen.frmalbum
+                Dim positionen As New List(Of String)
+                For Each mm As Boolean In {False, True}
+                    Main.OFD.FileName = Jpeg(Path.Combine(Daten, "hafen" & mm & ".jpg"), "2020:05:01 12:00:00", 33.8568, 151.2153, mm)
+                    album.ToolStripButton1.PerformClick()
+                    positionen.Add(album.txtlat.Text & " " & album.txtLNG.Text)
+                Next
+                Assert.StartsWith("33!8568", positionen(0))
+                Assert.Equal(positionen(0), positionen(1))
+                album.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BildbetrachterNachGruppeUndDatum()
         Starten()
         Dim allgemein As String = Path.Combine(Daten, "Allgemein")
         Run(Sub()
                 GpxDatei(Path.Combine("Allgemein", "albtour.gpx"), 3)
                 Jpeg(Path.Combine(allgemein, "albtour+Bank#49!001_8!5.jpg"), "2020:05:01 10:00:10")
+                ' Groups whose photos the folder lists mixed up.
+                Dim gruppen As New List(Of String)
+                For i As Integer = 1 To 3
+                    For Each g As String In {"rad", "00_Privat", "00_Urlaub"}
+                        gruppen.Add(Jpeg(Path.Combine(allgemein, g & "+B" & i & "#49!001_8!5.jpg")))
+                    Next
+                Next
                 Main.CleanAll()
                 Main.BildbetrachterToolStripMenuItem.PerformClick()
                 Dim v As frmAlbumView = Formen.frmAlbumView
                 Assert.Contains("Urlaub", v.cmbFOLDER.Items.Cast(Of String))
+                Dim texte As List(Of String) = v.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToList()
+                gruppen.ForEach(Sub(f) File.Delete(f))
+                Assert.Equal(texte.Distinct().Count(), texte.Count)
                 Dim gruppe As TreeNode = v.TreeView1.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "albtour")
                 Assert.Equal("Bank", gruppe.Nodes(0).Text)
                 v.TreeView1.SelectedNode = gruppe.Nodes(0)
