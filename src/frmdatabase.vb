@@ -581,7 +581,7 @@ Public Class frmdatabase
 
     Private Sub CSVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CSVToolStripMenuItem.Click
         frmmain.SFD.Filter = "CSV Datei|*.csv"
-        frmmain.SFD.ShowDialog()
+        If frmmain.SFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If Len(frmmain.SFD.FileName) < 3 Then Exit Sub
         SaveListCSV(frmmain.SFD.FileName)
     End Sub

@@ -124,9 +124,10 @@ Partial Public Class frmmain
         frmdatabase.txtdistance.Text = dg2.Item(1, 0).Value
         frmdatabase.txtspeed.Text = dg2.Item(1, 4).Value
         frmdatabase.txtzeit.Text = dg2.Item(1, 2).Value
-        ' This takes the second-to-last row of the database grid and adds one. For example, "7"
-        ' becomes "08" and a blank value becomes "01". Fewer than two rows throws an error.
-        Dim num = Trim(Str(Val(frmdatabase.dg.Item(1, frmdatabase.dg.Rows.Count - 2).Value) + 1))
+        ' This takes the second-to-last row of the database grid (the last track) and adds one.
+        ' For example, "7" becomes "08". An empty database has only the new-row line, whose blank
+        ' ID becomes "01".
+        Dim num = Trim(Str(Val(frmdatabase.dg.Item(1, Math.Max(frmdatabase.dg.Rows.Count - 2, 0)).Value) + 1))
         If Len(num) < 2 Then num = "0" & num
 
 

@@ -20,6 +20,23 @@ Public Class DatenbankTests
     End Sub
 
     <Fact>
+    Public Sub ErsterTrackUeberDasMenue()
+        Starten()
+        Dim allgemein As String = Path.Combine(Daten, "Allgemein")
+        Run(Sub()
+                File.Delete(Path.Combine(allgemein, "TrackDataBase.xml"))
+                GpxLaden(GpxDatei("erster.gpx", 4))
+                Main.TrackDerDatenbankHinzufügenToolStripMenuItem.PerformClick()
+                Dim db As frmdatabase = Formen.frmdatabase
+                Assert.Equal("01_erster.gpx", db.txtDatei.Text)
+                Hinzufuegen(db, "Die erste Runde", "Fahrrad")
+                Assert.Equal(1, Tracks(db))
+                Assert.True(File.Exists(Path.Combine(allgemein, "01_erster.gpx")))
+                db.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DatenbankHinzufuegenFilternSuchenLadenLoeschenExportieren()
         Starten()
         Dim allgemein As String = Path.Combine(Daten, "Allgemein")
