@@ -32,9 +32,6 @@ Public Class LoadData
         frmmain.SP1.Close()
         frmmain.DG.Rows.Clear()
         frmmain.ReadNMEA(zeilen)
-        frmmain.CalcGPX(True)
-        frmmain.AddTrackToMap()
-        frmmain.ReadCords()
         Me.Close()
     End Sub
 

@@ -67,6 +67,7 @@ Module Trackalyzer_KoordinatenRechner
         Dim mins As Double = Val(Trim(Teil2(koor, " ")))
         mins = mins / 60
         Dim druff As String = Str(Val(hlper) + mins)
+        If WEST = "-" Then druff = "-" & Trim(druff)
 
         Return Replace(druff, ",", ".")
     End Function
@@ -88,6 +89,7 @@ Module Trackalyzer_KoordinatenRechner
         Dim mins As Double = Val(Trim(Teil2(koor, " ")))
         mins = mins / 60
         Dim druff As String = Str(Val(hlper) + mins)
+        If NORD = "-" Then druff = "-" & Trim(druff)
         Return Replace(druff, ",", ".")
 
     End Function

@@ -46,9 +46,9 @@ Public Class frmedit
             LRef.Lng = MakeZahl(frmmain.DG.Item(2, 0).Value)
             marker = New GMap.NET.WindowsForms.Markers.GMarkerGoogle(RefPoint, GMarkerGoogleType.blue_small)
             marker.Position = LRef
-            marker.ToolTipText = "0"
-            ' Column 10 holds the marker number: 0 for the start, otherwise row index + 1.
-            frmmain.DG.Item(10, 0).Value = 0
+            marker.ToolTipText = "1"
+            ' Column 10 holds the marker number, the row index + 1, so the start is 1.
+            frmmain.DG.Item(10, 0).Value = 1
             TOP_EDIT.Markers.Add(marker)
             Dim cc As Integer
             ' The last grid row is left out here and at the end marker.
@@ -75,9 +75,9 @@ Public Class frmedit
             LRef.Lng = MakeZahl(frmmain.DG.Item(2, frmmain.DG.Rows.Count - 2).Value)
             marker = New GMap.NET.WindowsForms.Markers.GMarkerGoogle(RefPoint, GMarkerGoogleType.blue_small)
             marker.Position = LRef
-            ' After the loop cc equals Rows.Count - 1, so the end marker's number is Rows.Count.
-            marker.ToolTipText = cc + 1
-            frmmain.DG.Item(10, frmmain.DG.Rows.Count - 2).Value = cc + 1
+            ' After the loop cc equals Rows.Count - 1, the end row's index + 1.
+            marker.ToolTipText = cc
+            frmmain.DG.Item(10, frmmain.DG.Rows.Count - 2).Value = cc
             TOP_EDIT.Markers.Add(marker)
             frmmain.GMap1.Refresh()
             Me.Close()

@@ -63,6 +63,10 @@ Partial Public Class frmmain
             MsgBox("Proxy Settings wurden nicht gefunden", MsgBoxStyle.Critical, "Netzwerkfehler")
         End Try
         GMap1.MapProvider = OpenCycleMapProvider.Instance
+        ' The saved map type is set as its Kartentyp menu item sets it.
+        For Each Typ As ToolStripItem In KartentypToolStripMenuItem.DropDownItems
+            If Typ.Text = ss.Kartentyp Then Typ.PerformClick()
+        Next
         ' Cleared first so that calling this again does not add the same overlays twice.
         GMap1.Overlays.Clear()
 

@@ -45,13 +45,6 @@ Partial Public Class frmmain
                     Dim d1 As Date = CDate(DG.Item(0, (i - 1)).Value)
                     Dim d2 As Date = CDate(DG.Item(0, i).Value)
                     delta_secound = DateDiff(DateInterval.Second, d1, d2)
-
-                    dGeschw = MakeZahl(DG.Item(6, i).Value) - MakeZahl(DG.Item(6, (i - 1)).Value)
-
-                    iGeschw = MakeZahl(DG.Item(5, i).Value)
-
-                    ' Dividing by zero seconds gives NaN or Infinity. Only NaN is cleared later.
-                    Geschw = dGeschw / iGeschw
                 End If
 
                 ' Row 0 and repeated positions get 0.0001 instead of zero. Each repeated point
@@ -68,14 +61,26 @@ Partial Public Class frmmain
                 ' For row 0, delta_secound is still 0.
                 DG.Item(5, i).Value = delta_secound
 
-                If ss.Entfernung = "m" Then
-                    ' For example, 50 m over 10 s gives 5 m/sec.
-                    DG.Item(6, i).Value = MakeZahl(DG.Item(4, i).Value) / MakeZahl(DG.Item(5, i).Value)
+                ' The speed follows its own unit setting; the row's distance is in ss.Entfernung.
+                If ss.geschwindigkeit = "m/sec" Then
+                    ' For example, 50 m (0.05 km times 1000) over 10 s gives 5 m/sec.
+                    DG.Item(6, i).Value = MakeZahl(DG.Item(4, i).Value) * IIf(ss.Entfernung = "km", 1000, 1) / MakeZahl(DG.Item(5, i).Value)
                 End If
 
-                If ss.Entfernung = "km" Then
-                    ' For example, 0.05 km over 10 s is 0.05 / (10 / 3600), which gives 18 km/h.
-                    DG.Item(6, i).Value = MakeZahl(DG.Item(4, i).Value) / (MakeZahl(DG.Item(5, i).Value) / 3600)
+                If ss.geschwindigkeit = "km/h" Then
+                    ' For example, 0.05 km (50 m divided by 1000) over 10 s is 0.05 / (10 / 3600),
+                    ' which gives 18 km/h.
+                    DG.Item(6, i).Value = MakeZahl(DG.Item(4, i).Value) / IIf(ss.Entfernung = "m", 1000, 1) / (MakeZahl(DG.Item(5, i).Value) / 3600)
+                End If
+
+                ' The acceleration uses this row's time step and speed, written just above.
+                If i > 0 Then
+                    dGeschw = MakeZahl(DG.Item(6, i).Value) - MakeZahl(DG.Item(6, (i - 1)).Value)
+
+                    iGeschw = MakeZahl(DG.Item(5, i).Value)
+
+                    ' Dividing by zero seconds gives NaN or Infinity. Only NaN is cleared later.
+                    Geschw = dGeschw / iGeschw
                 End If
 
                 ' Only speeds above 0.03 count toward the average moving speed, so standing points
@@ -90,7 +95,7 @@ Partial Public Class frmmain
                 End If
                 DG.Item(7, i).Value = Geschw
 
-                If Double.IsNaN(DG.Item(6, i).Value) Then
+                If Double.IsNaN(DG.Item(6, i).Value) Or Double.IsInfinity(DG.Item(6, i).Value) Then
                     DG.Item(6, i).Value = 0
                 End If
 
@@ -103,8 +108,8 @@ Partial Public Class frmmain
             End If
         Next
 
-        ' The sum is divided by the count minus one. Speeds summing to 30 over 4 rows give 10.
-        dis_dir = dis_dir / (mcount - 1)
+        ' The sum is divided by the count. Speeds summing to 30 over 4 rows give 7.5.
+        dis_dir = dis_dir / mcount
         ' This is the straight line from row 0 to the last looped row, whether or not those rows
         ' have a time.
         Distance_DIRECT = CalcDistance(MakeZahl(DG.Item(1, 0).Value), MakeZahl(DG.Item(2, 0).Value), MakeZahl(DG.Item(1, DG.Rows.Count - 2).Value), MakeZahl(DG.Item(2, DG.Rows.Count - 2).Value))
@@ -119,19 +124,19 @@ Partial Public Class frmmain
 
         If ss.Entfernung = "km" Then
             DG.Columns(4).HeaderText = "Strecke [km]"
-            DG.Columns(6).HeaderText = "Geschwindigkeit [km/h]"
+            DG.Columns(6).HeaderText = "Geschwindigkeit [" & ss.geschwindigkeit & "]"
             DG.Columns(8).HeaderText = "Strecke [km]"
             txt = " km"
-            scal = " km/h"
+            scal = " " & ss.geschwindigkeit
         End If
 
         ' With any other unit setting, scal stays empty and txt stays " m".
         If ss.Entfernung = "m" Then
             DG.Columns(4).HeaderText = "Strecke [m]"
-            DG.Columns(6).HeaderText = "Geschwindigkeit [m/sec]"
+            DG.Columns(6).HeaderText = "Geschwindigkeit [" & ss.geschwindigkeit & "]"
             DG.Columns(8).HeaderText = "Strecke [m]"
             txt = " m"
-            scal = " m/sec"
+            scal = " " & ss.geschwindigkeit
         End If
 
         If box = True Then
@@ -141,7 +146,7 @@ Partial Public Class frmmain
         dg2.Rows.Add("Strecke total:", Format(Distance_TOTAL, "0.000") & txt)
         dg2.Rows.Add("Strecke direkt:", Format(Distance_DIRECT, "0.000") & txt)
         dg2.Rows.Add("Zeit total:", Zeit_TOTAL)
-        dg2.Rows.Add("Trackpunkte:", DG.Rows.Count - 2)
+        dg2.Rows.Add("Trackpunkte:", DG.Rows.Count - 1)
         dg2.Rows.Add("Geschw:", Format(dis_dir, "0.000") & scal)
     End Sub
 

@@ -318,9 +318,9 @@ Code:
         Dim ind As Integer
         ind = TOP_EDIT.Markers.Item(CurrentMarkerId).ToolTipText
         c = 0
-        ' Column 10 is cleared for rows 0 up to and including ind. The rows themselves are only
-        ' removed when editing ends.
-        For i = 0 To ind Step 1
+        ' Column 10 is cleared for rows 0 up to and including this marker's row ind - 1. The rows
+        ' themselves are only removed when editing ends.
+        For i = 0 To ind - 1 Step 1
             If Len(DG.Rows(i).Cells(10).Value) > 0 Then
                 DG.Rows(i).Cells(10).Value = ""
                 c += 1
@@ -381,9 +381,9 @@ Code:
         If fn = "" Then Exit Sub
         If MsgBox("Überschreiben der Datei " & fn & " ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
         ' An extension other than gpx, csv or tal writes nothing, yet the title is still updated.
-        If Teil2(fn, ".") = "gpx" Then SaveMarkedTrack(fn)
-        If Teil2(fn, ".") = "csv" Then SaveCSV(fn)
-        If Teil2(fn, ".") = "tal" Then SaveTAL(fn)
+        If IO.Path.GetExtension(fn) = ".gpx" Then SaveMarkedTrack(fn)
+        If IO.Path.GetExtension(fn) = ".csv" Then SaveCSV(fn)
+        If IO.Path.GetExtension(fn) = ".tal" Then SaveTAL(fn)
         Me.Text = "Trackalyzer - " & fn
     End Sub
 
@@ -405,9 +405,9 @@ Code:
         SFD.ShowDialog()
         fn = SFD.FileName
         If fn = "" Then Exit Sub
-        If Teil2(fn, ".") = "gpx" Then SaveMarkedTrack(fn)
-        If Teil2(fn, ".") = "csv" Then SaveCSV(fn)
-        If Teil2(fn, ".") = "tal" Then SaveTAL(fn)
+        If IO.Path.GetExtension(fn) = ".gpx" Then SaveMarkedTrack(fn)
+        If IO.Path.GetExtension(fn) = ".csv" Then SaveCSV(fn)
+        If IO.Path.GetExtension(fn) = ".tal" Then SaveTAL(fn)
         Me.Text = "Trackalyzer - " & fn
     End Sub
 

@@ -145,13 +145,13 @@ err_:
         End If
         ' Only gpx, csv and tal are saved. Any other extension writes nothing, but the title is
         ' still rewritten below.
-        If Teil2(filename, ".") = "gpx" Then
+        If IO.Path.GetExtension(filename) = ".gpx" Then
             SaveMarkedTrack(filename)
         End If
-        If Teil2(filename, ".") = "csv" Then
+        If IO.Path.GetExtension(filename) = ".csv" Then
             SaveCSV(filename)
         End If
-        If Teil2(filename, ".") = "tal" Then
+        If IO.Path.GetExtension(filename) = ".tal" Then
             SaveTAL(filename)
         End If
         ' Keeps the "Trackalyzer - file" form so the next save finds the same name again.

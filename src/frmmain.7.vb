@@ -48,18 +48,14 @@ Partial Public Class frmmain
             Loop
             FileClose(1)
             ReadNMEA(zeilen)
-            CalcGPX(True)
-            AddTrackToMap()
-            ReadCords()
-            CalcGPX(False)
-            Calc3D()
         Catch ex As Exception
             MsgBox(Err.Description)
         End Try
     End Sub
 
     ''' <summary>
-    ''' $GPRMC/$GPGGA lines to grid rows; used by the NMEA import and by LoadData.
+    ''' $GPRMC/$GPGGA lines to grid rows, computed and drawn as a track; used by the NMEA import
+    ''' and by LoadData.
     ''' </summary>
     Public Sub ReadNMEA(ByVal zeilen As List(Of String))
         Dim nmeainhalt(12) As String
@@ -101,6 +97,11 @@ Partial Public Class frmmain
             End If
 
         Next
+        CalcGPX(True)
+        AddTrackToMap()
+        ReadCords()
+        CalcGPX(False)
+        Calc3D()
     End Sub
 
     Private Sub ÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÖffnenToolStripMenuItem.Click
@@ -122,6 +123,7 @@ Partial Public Class frmmain
         Dim lastline As Integer = 0
 
         DG.Rows.Clear()
+        Me.Text = "Trackalyzer - " & fname
         FileOpen(1, fname, OpenMode.Input)
 
         ' The first line is the header. It and every data line must have at least ten
@@ -500,6 +502,8 @@ schei:
         Dim p2 As New GMap.NET.PointLatLng
         ' The coordinate is asked for as in the toolbar's search and added as a map click adds it.
         Koord = makeDP(InputBox("Koordinaten eingeben:" & vbNewLine & vbNewLine & "      N49 12.123 ; E007 59.222 ", "Streckenpunkt", "N49 12.123; E007 59.222 "))
+        ' Cancel gives an empty answer, which adds no point.
+        If Trim(Koord) = "" Then Exit Sub
         p2.Lat = MakeZahl(MakeGRADNORD(Trim(Teil1(Koord, ";"))))
         p2.Lng = MakeZahl(MakeGRADWEst(Trim(Teil2(Koord, ";"))))
         TOP_TRACKS.Markers.Add(New GMap.NET.WindowsForms.Markers.GMarkerGoogle(p2, GMap.NET.WindowsForms.Markers.GMarkerGoogleType.green_pushpin))

@@ -14,37 +14,42 @@ Public Class BearbeitenTests
                 Dim foto As String = Jpeg(Path.Combine(Daten, "marker.jpg"))
                 GpxLaden(GpxDatei(Path.Combine("Allgemein", "edit.gpx"), 10))
                 Main.TSMPtrackStarten.PerformClick()
-                Formen.frmedit.cmbm.Text = "200"
+                Formen.frmedit.cmbm.Text = "100"
                 Formen.frmedit.Button1.PerformClick()
-                ' Markers at the start, every 200 m (rows 2, 4, 6, 8) and at the end.
-                Assert.Equal(6, Trackalyzer_Values.TOP_EDIT.Markers.Count)
-                Assert.Equal("5", Trackalyzer_Values.TOP_EDIT.Markers(2).ToolTipText)
+                ' Markers at the start, on every row from the second (111 m apart) and at the end.
+                Assert.Equal(11, Trackalyzer_Values.TOP_EDIT.Markers.Count)
                 Assert.Equal(49.0, Trackalyzer_Values.TOP_EDIT.Markers(0).Position.Lat, 6)
-                Trackalyzer_Values.CurrentMarkerId = 3
+                Trackalyzer_Values.CurrentMarkerId = 0
                 Main.TrackpunktLöschenToolStripMenuItem.PerformClick()
-                Assert.False(Trackalyzer_Values.TOP_EDIT.Markers(3).IsVisible)
-                Trackalyzer_Values.CurrentMarkerId = 2
+                Assert.Equal("", Main.DG.Item(10, 0).Value)
+                Trackalyzer_Values.CurrentMarkerId = 6
+                Main.TrackpunktLöschenToolStripMenuItem.PerformClick()
+                Assert.False(Trackalyzer_Values.TOP_EDIT.Markers(6).IsVisible)
+                Trackalyzer_Values.CurrentMarkerId = 4
                 Main.BeschreibungAngebenToolStripMenuItem.PerformClick()
                 Main.OFD.FileName = foto
                 Main.BildHinzufügenToolStripMenuItem.PerformClick()
                 Assert.Equal("edit+Gipfel_Kreuz#49!004_8!5.jpg", Main.DG.Item(12, 4).Value)
                 Assert.True(File.Exists(Path.Combine(Daten, "Allgemein", "edit+Gipfel_Kreuz#49!004_8!5.jpg")))
-                Trackalyzer_Values.CurrentMarkerId = 4
+                Trackalyzer_Values.CurrentMarkerId = 10
+                Main.BeschreibungAngebenToolStripMenuItem.PerformClick()
+                Trackalyzer_Values.CurrentMarkerId = 8
                 Main.GMap1.Size = New Size(400, 300)
                 Main.VerschiebenToolStripMenuItem.PerformClick()
                 MenueTests.Maus("OnMouseMove", 200, 150)
                 MenueTests.Maus("OnMouseClick", 200, 150)
                 Dim ziel As Double = Main.GMap1.Position.Lat
                 Assert.Equal(ziel, CDbl(Val(Main.DG.Item(1, 8).Value)), 6)
-                Trackalyzer_Values.CurrentMarkerId = 1
+                Trackalyzer_Values.CurrentMarkerId = 2
                 Main.LöscheTrackVorDiesemPunktToolStripMenuItem.PerformClick()
                 Main.TSMPTrackBeenden.PerformClick()
-                ' Kept: the marked rows 4, 8 and 9, minus those deleted.
-                Assert.Equal(3, Main.DG.Rows.Count - 1)
-                Assert.Equal("49,004", Breite(0))
-                Assert.Equal("Gipfel", Main.DG.Item(9, 0).Value)
-                Assert.Equal(Format(ziel, "0.000"), Breite(1))
-            End Sub, "Gipfel", "", "Gipfel Kreuz", "Ja")
+                ' Kept: rows 3, 4, 5, 7, 8 and 9.
+                Assert.Equal(6, Main.DG.Rows.Count - 1)
+                Assert.Equal("49,003", Breite(0))
+                Assert.Equal("Gipfel", Main.DG.Item(9, 1).Value)
+                Assert.Equal(Format(ziel, "0.000"), Breite(4))
+                Assert.Equal("Ende", Main.DG.Item(9, 5).Value)
+            End Sub, "Gipfel", "", "Gipfel Kreuz", "Ende", "Ja")
     End Sub
 
     <Fact>

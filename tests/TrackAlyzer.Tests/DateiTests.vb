@@ -21,30 +21,53 @@ Public Class DateiTests
     End Sub
 
     <Fact>
+    Public Sub ImportBerechnetGeschwindigkeitBeschleunigungUndSuedWest()
+        Starten()
+        Run(Sub()
+                ' Five points 111.2 m and 10 s apart: a steady speed.
+                Main.OFD.FileName = GpxDatei("rechnen.gpx", 5)
+                Main.GPXToolStripMenuItem1.PerformClick()
+                Dim tempo As Double = Trackalyzer_Functions.MakeZahl(Main.DG.Item(6, 1).Value)
+                Assert.Equal(40.03, tempo, 2)
+                Assert.Equal(0.0, CDbl(Main.DG.Item(6, 0).Value))
+                Assert.Equal(Format(tempo, "0.000") & " km/h", Main.dg2.Item(1, 4).Value)
+                Assert.Equal(5, Main.dg2.Item(1, 3).Value)
+                Assert.Equal(tempo / 10, CDbl(Main.DG.Item(7, 1).Value), 6)
+                Assert.Equal(0.0, CDbl(Main.DG.Item(7, 4).Value), 4)
+                ' South and west give negative numbers.
+                Main.ToolStripButton6.PerformClick()
+                Assert.Equal(-33.85, Main.GMap1.Position.Lat, 5)
+                Assert.Equal(-70.65, Main.GMap1.Position.Lng, 5)
+            End Sub, "", "", "S33 51.000; W070 39.000")
+    End Sub
+
+    <Fact>
     Public Sub SpeichernUnterUndOeffnen()
         Starten()
         Run(Sub()
+                ' The file type comes from the file name, also in a folder whose name has a dot.
+                Dim ordner As String = Path.Combine(Daten, "max.muster")
+                Directory.CreateDirectory(ordner)
                 GpxLaden(GpxDatei("speichern.gpx", 4))
                 For Each endung As String In {"gpx", "tal", "csv"}
-                    Main.SFD.FileName = Path.Combine(Daten, "kopie." & endung)
+                    Main.SFD.FileName = Path.Combine(ordner, "kopie." & endung)
                     Main.SpeichernUnterToolStripMenuItem.PerformClick()
                     Assert.Equal("Trackalyzer - " & Main.SFD.FileName, Main.Text)
                 Next
-                Assert.Contains("<trkpt lat='49.003' lon='8.5'>", File.ReadAllText(Path.Combine(Daten, "kopie.gpx")))
-                Assert.Equal(5, File.ReadAllLines(Path.Combine(Daten, "kopie.csv")).Length)
+                Assert.Contains("<trkpt lat='49.003' lon='8.5'>", File.ReadAllText(Path.Combine(ordner, "kopie.gpx")))
+                Assert.Equal(5, File.ReadAllLines(Path.Combine(ordner, "kopie.csv")).Length)
                 Main.NeuToolStripMenuItem.PerformClick()
                 Assert.Equal(0, Main.DG.Rows.Count - 1)
                 Assert.Equal(0, Trackalyzer_Values.TOP_TRACKS.Routes.Count)
-                Main.OFD.FileName = Path.Combine(Daten, "kopie.tal")
+                Main.OFD.FileName = Path.Combine(ordner, "kopie.tal")
                 Main.ÖffnenToolStripMenuItem.PerformClick()
                 Assert.Equal(4, Main.DG.Rows.Count - 1)
                 Assert.Equal("49.003", Main.DG.Item(1, 3).Value)
                 Assert.Equal(0.3336, Trackalyzer_Values.Distance_TOTAL, 3)
-                ' Speichern overwrites the file in the title, here the .tal file.
-                Main.Text = "Trackalyzer - " & Path.Combine(Daten, "kopie.gpx")
+                ' Speichern overwrites the opened .tal file.
                 Main.DG.Rows.RemoveAt(3)
                 Main.SpeichernToolStripMenuItem.PerformClick()
-                Assert.DoesNotContain("49.003", File.ReadAllText(Path.Combine(Daten, "kopie.gpx")))
+                Assert.Equal(4, File.ReadAllLines(Path.Combine(ordner, "kopie.tal")).Length)
             End Sub, "", "", "", "", "Ja", "", "Ja")
     End Sub
 End Class

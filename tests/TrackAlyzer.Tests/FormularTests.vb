@@ -2,10 +2,12 @@ Imports TrackAlyzer
 
 Public Class FormularTests
 
-    Private Sub Einheit(wert As String, Optional port As String = "8080")
+    Private Sub Einheit(wert As String, Optional port As String = "8080", Optional karte As String = "OSM")
         Main.EinstellungenToolStripMenuItem1.PerformClick()
         Dim s As frmsettings = Formen.frmsettings
         s.cmbEntfernung.Text = wert
+        s.cmbgeschwindigkeit.Text = "km/h"
+        s.cmbKartentyp.Text = karte
         s.txtport.Text = port
         s.cmdSpeichern.PerformClick()
     End Sub
@@ -17,9 +19,14 @@ Public Class FormularTests
                 Try
                     Einheit("m")
                     Assert.Equal("m", Trackalyzer_Values.ss.Entfernung)
-                    GpxLaden(GpxDatei("einheit.gpx", 5))
+                    Main.OFD.FileName = GpxDatei("einheit.gpx", 5)
+                    Main.GPXToolStripMenuItem1.PerformClick()
                     Assert.Equal(444.8, Trackalyzer_Values.Distance_TOTAL, 1)
                     Assert.Equal("Strecke [m]", Main.DG.Columns(4).HeaderText)
+                    ' The speed keeps its own unit: 111.2 m in 10 s is 40.03 km/h.
+                    Assert.Equal("Geschwindigkeit [km/h]", Main.DG.Columns(6).HeaderText)
+                    Assert.Equal(40.03, Trackalyzer_Functions.MakeZahl(Main.DG.Item(6, 2).Value), 2)
+                    Assert.EndsWith(" km/h", Main.dg2.Item(1, 4).Value)
                     ' A port that is not a number is refused and cfg.txt keeps the unit.
                     Einheit("km", "abc")
                     Formen.frmsettings.Close()
@@ -29,6 +36,24 @@ Public Class FormularTests
                     Einheit("km")
                 End Try
                 Assert.Equal("km", Trackalyzer_Values.ss.Entfernung)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GespeicherterKartentypGiltBeimStart()
+        Starten()
+        Run(Sub()
+                Try
+                    Einheit("km", , "Satelite")
+                    Assert.Same(GMap.NET.MapProviders.BingHybridMapProvider.Instance, Main.GMap1.MapProvider)
+                    Using neu As New frmmain
+                        neu.Show()
+                        Assert.Same(GMap.NET.MapProviders.BingHybridMapProvider.Instance, neu.GMap1.MapProvider)
+                    End Using
+                Finally
+                    Einheit("km")
+                End Try
+                Assert.Same(GMap.NET.MapProviders.OpenCycleMapProvider.Instance, Main.GMap1.MapProvider)
             End Sub)
     End Sub
 
@@ -63,6 +88,9 @@ Public Class FormularTests
                 Assert.Equal(48.1173, Trackalyzer_Functions.MakeZahl(Main.DG.Item(1, 0).Value), 4)
                 Assert.Equal(11.5267, Trackalyzer_Functions.MakeZahl(Main.DG.Item(2, 1).Value), 4)
                 Assert.Equal("546", Main.DG.Item(3, 1).Value)
+                ' Computed as the NMEA import computes: 1.187 km in 10 s (427.4 km/h), its acceleration and 3D distance.
+                Assert.Equal(42.74, CDbl(Main.DG.Item(7, 1).Value), 2)
+                Assert.Equal(1.187, CDbl(Main.DG.Item(11, 1).Value), 3)
                 ' Without a serial device the logger's port can't be opened; that is reported.
                 Main.DatenLadenToolStripMenuItem.PerformClick()
                 Formen.LoadData.cmbport.Text = "/dev/ttyGIBTESNICHT"
@@ -82,6 +110,9 @@ Public Class FormularTests
                 Assert.Equal(1, Main.DG.Rows.Count - 1)
                 Assert.Equal(49.20205, Main.DG.Item(1, 0).Value, 5)
                 Assert.Equal(7.98703, Main.DG.Item(2, 0).Value, 5)
-            End Sub, "N49 12.123; E007 59.222")
+                ' Cancel adds no point.
+                Main.TSMPcor.PerformClick()
+                Assert.Equal(1, Main.DG.Rows.Count - 1)
+            End Sub, "N49 12.123; E007 59.222", "")
     End Sub
 End Class
