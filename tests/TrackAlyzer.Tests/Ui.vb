@@ -7,6 +7,7 @@ Friend Module Ui
     Private Host As Control
     Private ReadOnly Antworten As New Queue(Of String)
     Private ReadOnly Beantwortet As New Dictionary(Of Form, Date)
+    Private ReadOnly Geoeffnet As New Dictionary(Of Form, Date)
     ''' <summary>The texts of the message boxes answered so far.</summary>
     Public ReadOnly Meldungen As New List(Of String)
 
@@ -64,6 +65,14 @@ Friend Module Ui
         ' A dialog is answered once while it closes; file dialogs show the same form again.
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
             If Not f.Modal OrElse (Beantwortet.ContainsKey(f) AndAlso Now < Beantwortet(f).AddSeconds(0.5)) Then Continue For
+            ' Mono's file dialog (its MWFFileView) makes thumbnails of its folder's pictures on a thread of its own;
+            ' closing the dialog while that thread works deadlocks the UI thread. So it is answered only once it has
+            ' been open 1.5 s, counted anew at each showing.
+            If Alle(f).Exists(Function(c) c.GetType().Name = "MWFFileView") Then
+                If Not Geoeffnet.ContainsKey(f) Then Geoeffnet(f) = Now
+                If Now < Geoeffnet(f).AddSeconds(1.5) Then Continue For
+                Geoeffnet.Remove(f)
+            End If
             Beantwortet(f) = Now
             Dim antwort As String = If(Antworten.Count > 0, Antworten.Dequeue(), "")
             Dim textFeld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
