@@ -1,9 +1,10 @@
 Module Trackalyzer_FileSystem
     ''' <summary>
     ''' The eight lines must come in the order WriteSettings writes them. Without cfg.txt, ss keeps
-    ''' its previous values.
+    ''' its previous values. A missing or bad line is reported and leaves the values from there on.
     ''' </summary>
     Public Sub ReadCFG()
+        On Error GoTo Fehler
         If Dir(Application.StartupPath & "\cfg.txt", vbNormal) <> "" Then
 
             FileOpen(1, Application.StartupPath & "\cfg.txt", OpenMode.Input)
@@ -21,6 +22,10 @@ Module Trackalyzer_FileSystem
             ss.Kartentyp = LineInput(1)
             FileClose(1)
         End If
+        Exit Sub
+Fehler:
+        MsgBox(Err.Description)
+        FileClose(1)
     End Sub
 
 

@@ -10,6 +10,8 @@ Module Trackalyzer_KoordinatenRechner
             Dim hlper As String
             Dim NORTH As String
             koor = Trim(koor)
+            ' A whole number gets its point, so that Teil1 finds the degrees.
+            If InStr(koor, ".") = 0 Then koor = koor & ".0"
             If Mid(koor, 1, 1) = "-" Then NORTH = "S" Else NORTH = "N"
             hlper = Replace(Teil1(koor, "."), "-", "")
             ' The fraction is rebuilt from the digits after the point, so the sign does not matter
@@ -26,6 +28,7 @@ Module Trackalyzer_KoordinatenRechner
         Dim hlper As String
         Dim WEST As String
         koor = Trim(koor)
+        If InStr(koor, ".") = 0 Then koor = koor & ".0"
         If Mid(koor, 1, 1) = "-" Then WEST = "W" Else WEST = "E"
         hlper = Replace(Teil1(koor, "."), "-", "")
         Dim mins As Double = Val("0." & Teil2(koor, "."))

@@ -349,8 +349,8 @@ Public Class frmAlbumView
             If ZEITGELADEN = False Then GPXFILE = DataPfad + "\" + txtGruppe.Text + ".gpx"
             If ZEITGELADEN = True Then GPXFILE = Teil1(txtdat.Text, "+") + ".gpx"
 
-            ' This check runs on the full photo path.
-            If InStr(txtdat.Text, "00_") > 0 Then
+            ' This check runs on the photo's file name, which follows the data folder in txtdat.
+            If Mid(txtdat.Text, Len(DataPfad) + 2, 3) = "00_" Then
                 MsgBox("Zu diesem Bild existiert kein Track" + vbCrLf + "Wenn Sie alle Bilder aus den freien Gruppen anzeigen möchten, Laden sie bitte die Bilder nach Gruppen")
                 Exit Sub
             End If

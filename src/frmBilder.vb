@@ -37,7 +37,7 @@ Public Class frmBilder
             ' The track file name comes from the main window title after "-". It is used in the
             ' photo names and for the reload below.
             Dim Filename As String = Teil2(frmmain.Text, "-")
-            Filename = Replace(Filename, " ", "")
+            Filename = Trim(Filename)
             Filename = System.IO.Path.GetFileName(Filename)
 
             Dim DatumDiffBild As Date

@@ -39,8 +39,15 @@ Public Class frmGPS
         Count = 0
         ' 4800 baud is the usual NMEA 0183 rate.
         frmmain.SP1.BaudRate = 4800
-        frmmain.SP1.PortName = cmbport.Text
-        frmmain.SP1.Open()
+        Try
+            frmmain.SP1.PortName = cmbport.Text
+            frmmain.SP1.Open()
+        Catch ex As Exception
+            ' A port that is busy, already open or missing is reported, and its marker taken back.
+            TOP_GPS.Markers.Remove(GPSMarker)
+            MsgBox(Err.Description)
+            Exit Sub
+        End Try
         frmmain.Timer1.Interval = 500
         frmmain.Timer1.Enabled = True
     End Sub
@@ -75,13 +82,16 @@ Public Class frmGPS
             txtsats.Text = parser1.parameters(6)
             txtalt.Text = parser1.parameters(8)
 
-            Dim m As New PointLatLng
-            m.Lat = CDbl(txtlat.Text)
-            m.Lng = CDbl(txtlon.Text)
-            ' Markers(0) is the marker added on connect, so GGA lines must not arrive before
-            ' Button1 runs.
-            TOP_GPS.Markers(0).Position = m
-            GPSPunkte.Add(m)
+            ' Without a fix the coordinate fields are empty, and the position stays.
+            If txtlat.Text <> "" And txtlon.Text <> "" Then
+                Dim m As New PointLatLng
+                m.Lat = CDbl(txtlat.Text)
+                m.Lng = CDbl(txtlon.Text)
+                ' Markers(0) is the marker added on connect, so GGA lines must not arrive before
+                ' Button1 runs.
+                TOP_GPS.Markers(0).Position = m
+                GPSPunkte.Add(m)
+            End If
         End If
         ' txtfix keeps the last GSA fix type (1 no fix, 2 2D, 3 3D), so GGA lines reuse it; other
         ' values stay white.
@@ -131,6 +141,8 @@ Public Class frmGPS
         If MsgBox("Aufzeichnung in Karte als Track laden?" + vbNewLine + "Alle Kartendaten werden gelöscht", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         Dim c As Double
         Dim lat, lon As Double
+        ' Without a received position there is nothing to load.
+        If GPSPunkte.Count = 0 Then Exit Sub
 
         frmmain.DG.Rows.Clear()
 
@@ -140,8 +152,7 @@ Public Class frmGPS
             lon += item.Lng
             c += 1
         Next
-        ' Example: (48, 11) and (50, 13) average to (49, 12); with no points c is 0 and both
-        ' become NaN.
+        ' Example: (48, 11) and (50, 13) average to (49, 12).
         lat /= c
         lon /= c
         frmmain.DG.Rows.Add({"", lat, lon, "", "", "", "", "", "", "Durchschnitt: " & lat & " / " & lon})

@@ -44,20 +44,19 @@ Public Class frmalbum
                 Print(1, "Allgemein" & vbCrLf)
                 Print(1, "Privat" & vbCrLf)
                 FileClose(1)
-            Else
-
-                FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Input)
-                Dim X As String
-                While Not EOF(1)
-                    X = LineInput(1)
-                    cmbGRUPPE.Items.Add(X)
-                    ' The edit list carries the "00_" prefix so its entries match the group column
-                    ' of non-track photos.
-                    cmbEDITGruppe.Items.Add("00_" & X)
-                End While
-                FileClose(1)
-                cmbGRUPPE.Text = "Allgemein"
             End If
+            ' The groups are then read like any saved file.
+            FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Input)
+            Dim X As String
+            While Not EOF(1)
+                X = LineInput(1)
+                cmbGRUPPE.Items.Add(X)
+                ' The edit list carries the "00_" prefix so its entries match the group column
+                ' of non-track photos.
+                cmbEDITGruppe.Items.Add("00_" & X)
+            End While
+            FileClose(1)
+            cmbGRUPPE.Text = "Allgemein"
 
         Catch ex As Exception
             MsgBox(Err.Description & vbCrLf & vbCrLf & "Bitte überprüfen Sie die Systemeinstellungen und den DXatenpfad")
@@ -143,7 +142,7 @@ Public Class frmalbum
 
             frmmain.GMap1.Zoom = 15
             frmmain.GMap1.Refresh()
-            Dim TOP_Marker As New GMap.NET.WindowsForms.Markers.GMarkerGoogle(RefPoint, GMap.NET.WindowsForms.Markers.GMarkerGoogleType.blue_dot)
+            Dim TOP_Marker As New GMap.NET.WindowsForms.Markers.GMarkerGoogle(P, GMap.NET.WindowsForms.Markers.GMarkerGoogleType.blue_dot)
             TOP_POI.Markers.Add(TOP_Marker)
         End If
 
@@ -371,6 +370,7 @@ Public Class frmalbum
                 PictureBox1.Image = Nothing
 
                 Kill(DataPfad & "\" & DG.Item(1, DG.CurrentRow.Index).Value)
+                LoadData(cmbfilter.Text)
 
 
             End If
@@ -399,8 +399,11 @@ Public Class frmalbum
     End Sub
 
     Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim Gruppe As String = CleanUTF(InputBox("Neuen Gruppennamen angeben"))
+        ' Cancel gives an empty name, which adds no group.
+        If Gruppe = "" Then Exit Sub
         FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Append)
-        Print(1, CleanUTF(InputBox("Neuen Gruppennamen angeben")) & vbCrLf)
+        Print(1, Gruppe & vbCrLf)
         FileClose(1)
         cmbGRUPPE.Items.Clear()
         FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Input)

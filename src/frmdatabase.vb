@@ -338,11 +338,10 @@ Public Class frmdatabase
             Dim s As String
             Try
                 For Each s In System.IO.Directory.GetFiles(DataPfad)
-                    ' An empty name must not reach InStr here, because InStr with an empty search
-                    ' string reports a match for every path and would delete the whole data
-                    ' folder. With a name, every file whose full path contains the track name is
-                    ' deleted, including photos and files of other tracks whose names contain it.
-                    If Len(dg.Item(2, dg.CurrentRow.Index).Value) > 0 AndAlso InStr(s, dg.Item(2, dg.CurrentRow.Index).Value) <> 0 Then Kill(s)
+                    ' The track's photos are named "<track file without extension>+...", as the
+                    ' html export finds them. An empty file name must not reach Teil1 here, because
+                    ' it gives "False" for every name without "+".
+                    If Len(dg.Item(5, dg.CurrentRow.Index).Value) > 0 AndAlso Teil1(System.IO.Path.GetFileName(s), "+") = Teil1(dg.Item(5, dg.CurrentRow.Index).Value, ".") Then Kill(s)
                 Next
             Catch ex As Exception
 
@@ -499,10 +498,10 @@ Public Class frmdatabase
             Dim OneJPG As String
             Dim Lat, Lon, mUrl As String
             frmmain.FOD.Description = "Ordner auswählen in dem die HTML Datei gespeichert werden soll"
-            frmmain.FOD.ShowDialog()
-            Pfad = frmmain.FOD.SelectedPath
-            ' An empty SelectedPath means the folder dialog was cancelled. Visibility and TopMost
-            ' are restored here because the main form was raised above this dialog.
+            Pfad = ""
+            If frmmain.FOD.ShowDialog() = Windows.Forms.DialogResult.OK Then Pfad = frmmain.FOD.SelectedPath
+            ' An empty path means the folder dialog was cancelled. Visibility and TopMost are
+            ' restored here because the main form was raised above this dialog.
             If Pfad = "" Then
                 Me.Visible = True
                 frmmain.TopMost = False
@@ -575,6 +574,8 @@ Public Class frmdatabase
         Catch ex As Exception
             MsgBox(Err.Description)
             FileClose(1)
+            Me.Visible = True
+            frmmain.TopMost = False
         End Try
 
     End Sub

@@ -46,14 +46,13 @@ Partial Public Class frmmain
         Try
 
 
-            ' The constructor can throw on an unusable host or port. The Catch reports it, and the
-            ' map is still set up below.
-            pr = New System.Net.WebProxy(ss.ProxyIP, ss.ProxyPort)
-
             GMap1.CacheLocation = Application.StartupPath
 
             stproxy.Text = "Kein Proxyserver"
             If ss.ProxyUse = True Then
+                ' The constructor can throw on an unusable host or port. The Catch reports it, and
+                ' the map is still set up below.
+                pr = New System.Net.WebProxy(ss.ProxyIP, ss.ProxyPort)
                 GMap.NET.MapProviders.GMapProvider.WebProxy = pr
                 stproxy.Text = "Proxy:" + ss.ProxyIP
             End If

@@ -34,10 +34,9 @@ Partial Public Class frmmain
         lat = MakeGRADNORD(lat)
         lon = MakeGRADWEst(lon2)
 
-        ' The implicit conversion to Double follows the current culture, so the dot becomes a
-        ' comma for a comma-decimal culture to read the fraction.
-        TP.Lat = Replace(lat, ".", ",")
-        TP.Lng = Replace(lon, ".", ",")
+        ' MakeZahl reads the dot as the decimal point in every culture.
+        TP.Lat = MakeZahl(lat)
+        TP.Lng = MakeZahl(lon)
         NR.Position = TP
 
         MainMarker.Tag = m
@@ -217,7 +216,8 @@ Partial Public Class frmmain
         ' Parse the file and display each of the nodes.
         With reader
             ' Values accumulate in the locals until the closing trkpt or wpt tag writes one grid
-            ' row.
+            ' row. ReadString stops at the element's end tag, so the loop's Read reaches the next
+            ' element even without whitespace between them.
             Do While Not (.EOF)
                 .Read()
                 If .NodeType = XmlNodeType.Element Then
@@ -250,22 +250,22 @@ Partial Public Class frmmain
 
 
                     If (.Name = "ele") Then
-                        elev = .ReadElementContentAsString
+                        elev = .ReadString
                     End If
 
 
                     If (.Name = "desc") Then
-                        name = .ReadElementContentAsString
+                        name = .ReadString
                     End If
 
                     If (.Name = "name") Then
-                        Inhalt3 = Trim(.ReadElementContentAsString)
+                        Inhalt3 = Trim(.ReadString)
                         name = Inhalt3
                     End If
 
                     If (.Name = "time") Then
 
-                        Inhalt2 = .ReadElementContentAsString
+                        Inhalt2 = .ReadString
                         Timeparameter = Inhalt2
 
                         Date1 = Teil1(Timeparameter, "T")
@@ -340,6 +340,7 @@ Partial Public Class frmmain
 
 Err_:
         FileClose()
+        If reader IsNot Nothing Then reader.Close()
         MsgBox("Error during import GPX!" & vbNewLine & Err.Description & vbNewLine & "Source: " & Err.Source)
 
     End Sub
@@ -485,7 +486,7 @@ Err_:
                 End If
 
 
-                If (.NodeType = XmlNodeType.Element And .Name = "trkpt") Then
+                If (.NodeType = XmlNodeType.EndElement And .Name = "trkpt") Then
 
                     Time = Replace(Time, "Z", "")
                     DG.Rows.Add(Date1 & " " & Time, lat, lon, elev)
@@ -510,6 +511,7 @@ Err_:
 
 Err_:
         FileClose()
+        If reader IsNot Nothing Then reader.Close()
         MsgBox("Error during import GPX!" & vbNewLine & Err.Description & vbNewLine & "Source: " & Err.Source)
 
     End Sub

@@ -168,28 +168,32 @@ Partial Public Class frmmain
         TOP_backs.Markers.Clear()
 
         With reader
-            Do While Not .EOF
-                .Read()
-                'http://www.w3.org/TR/2004/REC-xml-20040204/#NT-Name: Name 	::= NameStartChar (NameChar)*
-                'http://www.w3.org/TR/REC-xml-names/#ns-qualnames: QName 	   ::= PrefixedName | UnprefixedName
+            ' The file is closed also when reading fails.
+            Try
+                Do While Not .EOF
+                    .Read()
+                    'http://www.w3.org/TR/2004/REC-xml-20040204/#NT-Name: Name 	::= NameStartChar (NameChar)*
+                    'http://www.w3.org/TR/REC-xml-names/#ns-qualnames: QName 	   ::= PrefixedName | UnprefixedName
 
-                If .NodeType = Xml.XmlNodeType.Element Then
+                    If .NodeType = Xml.XmlNodeType.Element Then
 
-                    ' Names are matched exactly, so prefixed names such as gpx:trkpt are not
-                    ' picked up. Only trkpt elements are read.
-                    Select Case .Name
-                        Case "trkpt"
-                            r1.Lat = MakeZahl(.GetAttribute("lat"))
-                            r1.Lng = MakeZahl(.GetAttribute("lon"))
+                        ' Names are matched exactly, so prefixed names such as gpx:trkpt are not
+                        ' picked up. Only trkpt elements are read.
+                        Select Case .Name
+                            Case "trkpt"
+                                r1.Lat = MakeZahl(.GetAttribute("lat"))
+                                r1.Lng = MakeZahl(.GetAttribute("lon"))
 
-                            Pointlist.Add(r1)
+                                Pointlist.Add(r1)
 
-                    End Select
+                        End Select
 
-                End If
+                    End If
 
-            Loop
-            .Close()
+                Loop
+            Finally
+                .Close()
+            End Try
         End With
 
         rt = New GMapRoute(Pointlist, "back")
@@ -250,9 +254,8 @@ Partial Public Class frmmain
                 TOP_POI.Markers.Add(ppm)
             End If
 
-            ' A row with exactly two characters in column 9 or 12 matches neither test, so it is
-            ' neither a marker nor a route point.
-            If Len(DG.Item(9, i).Value) < 2 And Len(DG.Item(12, i).Value) < 2 Then
+            ' Every other row is a route point.
+            If Len(DG.Item(9, i).Value) <= 2 And Len(DG.Item(12, i).Value) <= 2 Then
 
                 r1.Lat = MakeZahl(DG.Item(1, i).Value)
                 r1.Lng = MakeZahl(DG.Item(2, i).Value)
@@ -338,7 +341,7 @@ L0:     MsgBox("Can not Add Track " & vbCrLf & Err.Description)
             End If
             tr.Datum = DG.Item(5, i).Value
 
-            trMarker = New Markers.GMarkerGoogle(RefPoint, Markers.GMarkerGoogleType.green_pushpin)
+            trMarker = New Markers.GMarkerGoogle(r1, Markers.GMarkerGoogleType.green_pushpin)
             trMarker.ToolTipText = DG.Item(9, i).Value
             TOP_MARKER.Markers.Add(trMarker)
 

@@ -73,7 +73,7 @@ Partial Public Class frmmain
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         OFD.Filter = "GPX|*.gpx"
-        OFD.ShowDialog()
+        If OFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim FName As String
         FName = OFD.FileName
         ReadGPX(FName)
@@ -118,8 +118,9 @@ Partial Public Class frmmain
         Try
             Dim Index As Integer
             Index = GR1.Cursors(0).GetCurrentIndex
-            ' Only indexes below Rows.Count - 2 select and scroll a grid row.
-            If (Index > -1 And Index < DG.Rows.Count - 2) Then
+            ' Only indexes of data rows, below the new-row line at Rows.Count - 1, select and scroll
+            ' a grid row.
+            If (Index > -1 And Index < DG.Rows.Count - 1) Then
                 DG.Rows(Index).Selected = True
                 DG.FirstDisplayedScrollingRowIndex = Index
 
@@ -240,9 +241,9 @@ Partial Public Class frmmain
         cols.Clear()
         ' Pending cell edits are committed before the values are read. Without this, an unfinished
         ' edit would be lost.
+        DG.EndEdit()
         DG.RefreshEdit()
         DG.Refresh()
-        DG.EndEdit()
         ' The menu state is reset before the question, so it also applies when the changes are
         ' rejected.
         TSMPTrackBeenden.Enabled = False
@@ -377,7 +378,7 @@ Code:
         ' The file name is taken from the window title, which is set to "Trackalyzer - " & path
         ' after each save.
         fn = Teil2(Me.Text, "-")
-        fn = Replace(fn, " ", "")
+        fn = Trim(fn)
         If fn = "" Then Exit Sub
         If MsgBox("Überschreiben der Datei " & fn & " ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
         ' An extension other than gpx, csv or tal writes nothing, yet the title is still updated.
@@ -402,7 +403,7 @@ Code:
             Exit Sub
         End If
         SFD.Filter = "GPX|*.gpx|Trackalyzer Datei|*.tal|CSV Datei|*.csv"
-        SFD.ShowDialog()
+        If SFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         fn = SFD.FileName
         If fn = "" Then Exit Sub
         If IO.Path.GetExtension(fn) = ".gpx" Then SaveMarkedTrack(fn)

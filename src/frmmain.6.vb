@@ -76,7 +76,7 @@ Partial Public Class frmmain
                 Print(1, ("  <wpt lat='" & Replace(DG.Item(1, i).Value, ",", ".") & "' lon='" & Replace(DG.Item(2, i).Value, ",", ".") & "'>" & vbCrLf))
 
                 Print(1, "<ele>" & DG.Item(3, i).Value & " </ele>" & vbCrLf)
-                Print(1, "<name>" & DG.Item(9, i).Value & " </name>")
+                Print(1, "<name>" & Security.SecurityElement.Escape(DG.Item(9, i).Value) & " </name>")
                 Print(1, "<sym>Waypoint</sym>" & vbCrLf)
                 Print(1, "</wpt>")
                 Print(1, vbCrLf)
@@ -107,8 +107,6 @@ err_:
         Dim wpt As String
         Dim selected As Integer
         Try
-            wpt = InputBox("geben Sie eine Beschreibung für diesen Trackpunkt an:", "Track bearbeiten", "Trackpunkt " & DG.Item(9, selected).Value)
-
             ' The marker's tooltip holds a 1-based row number. It is turned into a 0-based grid
             ' index and clamped at 0. Non-numeric tooltip text throws and ends in the Catch, so no
             ' description is stored.
@@ -118,6 +116,7 @@ err_:
             If selected < 0 Then
                 selected = 0
             End If
+            wpt = InputBox("geben Sie eine Beschreibung für diesen Trackpunkt an:", "Track bearbeiten", "Trackpunkt " & DG.Item(9, selected).Value)
 
             DG.Item(9, selected).Value = wpt
 
@@ -248,7 +247,7 @@ err_:
     Private Sub GPXToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GPXToolStripMenuItem1.Click
         Dim filename As String
         OFD.Filter = "GPX|*.gpx"
-        OFD.ShowDialog()
+        If OFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         filename = OFD.FileName
         Call ReadGPX(filename)
         CalcGPX(True)
@@ -273,11 +272,10 @@ err_:
         Try
             GMap1.Refresh()
             SFD.Filter = "Karten Abbild|*.jpg"
-            SFD.ShowDialog()
+            If SFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             filename = SFD.FileName
 
-            ' A cancelled dialog leaves FileName empty, so anything shorter than three characters
-            ' aborts.
+            ' A name shorter than three characters aborts.
             If Len(filename) < 3 Then
                 Exit Sub
             End If
@@ -297,6 +295,7 @@ err_:
 
                 g.DrawString(caption, headlineFont, brush, posX, posY)
                 bmp3.Save(filename, Imaging.ImageFormat.Jpeg)
+                g.Dispose() : bmp1.Dispose() : bmp2.Dispose() : bmp3.Dispose()
 
             Else
                 Thread.Sleep(1000)
@@ -317,7 +316,7 @@ err_:
         Dim filename As String
         Try
             SFD.Filter = "Diagram|*.jpg"
-            SFD.ShowDialog()
+            If SFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             filename = SFD.FileName
             If Len(filename) < 3 Then
                 Exit Sub

@@ -31,13 +31,12 @@ Partial Public Class frmmain
             TSMPTrackBeenden.Enabled = False
             TSMPtrackStarten.Enabled = True
             OFD.Filter = "nmea|*.nmea"
-            OFD.ShowDialog()
+            If OFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
             Dim fname As String
             fname = OFD.FileName
 
-            ' A cancelled dialog gives a short or empty name. Plots and grid are already cleared
-            ' above, so cancelling still leaves an empty view.
+            ' Plots and grid are already cleared above, so cancelling still leaves an empty view.
             If Len(fname) < 3 Then Exit Sub
             ' File number 1 is also used by opental and SaveRoute, so none of these may run while
             ' another holds it open.
@@ -106,7 +105,7 @@ Partial Public Class frmmain
 
     Private Sub ÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÖffnenToolStripMenuItem.Click
         OFD.Filter = "Trackalyzer Datei|*.tal"
-        OFD.ShowDialog()
+        If OFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim fname As String
         fname = OFD.FileName
         If Len(fname) > 3 Then
@@ -121,13 +120,15 @@ Partial Public Class frmmain
         Dim temptxt As String
         Dim header(12) As String
         Dim lastline As Integer = 0
+        ' Any error is reported and the file closed.
+        On Error GoTo Fehler
 
         DG.Rows.Clear()
         Me.Text = "Trackalyzer - " & fname
         FileOpen(1, fname, OpenMode.Input)
 
         ' The first line is the header. It and every data line must have at least ten
-        ' ";"-separated fields, or indexing up to 9 throws.
+        ' ";"-separated fields, or indexing up to 9 throws into Fehler.
         temptxt = LineInput(1)
         header = Split(temptxt, ";")
         vonzei = 0
@@ -153,7 +154,10 @@ Partial Public Class frmmain
         ' FileClose without arguments closes every file opened with FileOpen. It runs after the
         ' map calls, so the file stays open while they work.
         FileClose()
-
+        Exit Sub
+Fehler:
+        MsgBox(Err.Description)
+        FileClose()
     End Sub
 
     ''' <summary>
@@ -161,7 +165,7 @@ Partial Public Class frmmain
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         OFD.Filter = "Trackalyzer Datei|*.tal"
-        OFD.ShowDialog()
+        If OFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim fname As String
         fname = OFD.FileName
         If Len(fname) > 3 Then
@@ -215,7 +219,8 @@ Partial Public Class frmmain
     End Sub
 
     Private Sub DatenpfadEinstellenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DatenpfadEinstellenToolStripMenuItem.Click
-        FOD.ShowDialog()
+        ' Cancelled, the data path stays as it is.
+        If FOD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         DataPfad = FOD.SelectedPath
         ' Save stores the path for the next start, and Reload reads the stored values back.
         My.Settings.Datapfad = DataPfad
@@ -296,13 +301,13 @@ Partial Public Class frmmain
         Dim lin As String
         Dim zeil As String
         Dim hä As String
-        ' Any error goes to schei, including an empty name from a cancelled dialog, which makes
-        ' FileOpen fail. The handler closes all FileOpen files.
+        ' Any error goes to schei, which closes all FileOpen files. A cancelled dialog writes
+        ' nothing.
         On Error GoTo schei
         Dim ROUTENNAME As String
         ROUTENNAME = InputBox("Geben Sie eine Bezeichnung für die Route ein")
         SFD.Filter = "GPX|*.gpx|Trackalyzer Datei|*.tal|CSV Datei|*.csv"
-        SFD.ShowDialog()
+        If SFD.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         fname = SFD.FileName
         ' Output mode overwrites an existing file. The content is GPX whichever filter was chosen.
         FileOpen(1, fname, OpenMode.Output)
@@ -312,7 +317,7 @@ Partial Public Class frmmain
         Print(1, zeile)
         lin = "<gpx xmlns='http://www.topografix.com/GPX/1/1' xmlns:gpxx='http://www.garmin.com/xmlschemas/GpxExtensions/v3' xmlns:gpxtpx='http://www.garmin.com/xmlschemas/TrackPointExtension/v1' creator='WinOSM' version='1.1' xmlns:xsi='http://www.w3.org/2001/XMLSchema-instance' xsi:schemaLocation='http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd http://www.garmin.com/xmlschemas/GpxExtensions/v3 http://www.garmin.com/xmlschemas/GpxExtensionsv3.xsd http://www.garmin.com/xmlschemas/TrackPointExtension/v1 http://www.garmin.com/xmlschemas/TrackPointExtensionv1.xsd'>"
         Print(1, lin & vbCrLf)
-        lin = "<metadata><link href='http://www.trackautor.example'><text>A.Autor</text></link><time>" & Date.Today & "Z</time></metadata>"
+        lin = "<metadata><link href='http://www.trackautor.example'><text>A.Autor</text></link><time>" & Date.Today.ToString("s") & "Z</time></metadata>"
         Print(1, lin & vbCrLf)
 
         lin = "<rte>"
@@ -383,7 +388,7 @@ schei:
             Dim bildname_neu As String
             Dim marker As Integer
             TRKName = Teil2(Text, "-")
-            TRKName = Replace(TRKName, " ", "")
+            TRKName = Trim(TRKName)
             TRKName = System.IO.Path.GetFileName(TRKName)
             Dim NewName As String
             NewName = Teil1(TRKName, ".")
@@ -420,7 +425,7 @@ schei:
     Private Sub PhotoTaggingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PhotoTaggingToolStripMenuItem.Click
         Dim TRKName As String
         TRKName = Teil2(Text, "-")
-        TRKName = Replace(TRKName, " ", "")
+        TRKName = Trim(TRKName)
         TRKName = System.IO.Path.GetFileName(TRKName)
         If Dir(DataPfad & "\" & TRKName, FileAttribute.Normal) = "" Then MsgBox("Um ein Bild einem Wegpunkt zuzoordnen muss die GPX Datei zuerst der Datenbank hinzugefügt worden sein UND aus dieser geladen werden") : Exit Sub
         frmBilder.Show()
@@ -442,7 +447,7 @@ schei:
     Private Sub BilderAutomatischDemTrackHinzufügenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BilderAutomatischDemTrackHinzufügenToolStripMenuItem.Click
         Dim TRKName As String
         TRKName = Teil2(Text, "-")
-        TRKName = Replace(TRKName, " ", "")
+        TRKName = Trim(TRKName)
         TRKName = System.IO.Path.GetFileName(TRKName)
         If Dir(DataPfad & "\" & TRKName, FileAttribute.Normal) = "" Then MsgBox("Um ein Bild einem Wegpunkt zuzoordnen muss die GPX Datei zuerst der Datenbank hinzugefügt worden sein UND aus dieser geladen werden") : Exit Sub
         frmBilder.Show()
@@ -463,7 +468,7 @@ schei:
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         Dim TRKName As String
         TRKName = Teil2(Text, "-")
-        TRKName = Replace(TRKName, " ", "")
+        TRKName = Trim(TRKName)
         TRKName = System.IO.Path.GetFileName(TRKName)
         If Dir(DataPfad & "\" & TRKName, FileAttribute.Normal) = "" Then MsgBox("Um ein Bild einem Wegpunkt zuzoordnen muss die GPX Datei zuerst der Datenbank hinzugefügt worden sein UND aus dieser geladen werden") : Exit Sub
         frmBilder.Show()

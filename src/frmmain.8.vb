@@ -14,10 +14,10 @@ Partial Public Class frmmain
 
 
             ' The four edges are read fresh on every call, so the result depends on the current
-            ' zoom and pan.
-            Dim gmapleft_lat = Me.GMap1.FromLocalToLatLng(Me.GMap1.Left, Me.GMap1.Top).Lat
-            Dim gmapbottom_lat = Me.GMap1.FromLocalToLatLng(Me.GMap1.Left, Me.GMap1.Height).Lat
-            Dim gmapleft_lon = Me.GMap1.FromLocalToLatLng(Me.GMap1.Left, Me.GMap1.Top).Lng
+            ' zoom and pan. They are the map's own corners, from its local point 0, 0.
+            Dim gmapleft_lat = Me.GMap1.FromLocalToLatLng(0, 0).Lat
+            Dim gmapbottom_lat = Me.GMap1.FromLocalToLatLng(0, Me.GMap1.Height).Lat
+            Dim gmapleft_lon = Me.GMap1.FromLocalToLatLng(0, 0).Lng
             Dim gmapright_lon = Me.GMap1.FromLocalToLatLng(Me.GMap1.Width, Me.GMap1.Width).Lng
 
             Debug.Print(gmapleft_lat & " " & gmapbottom_lat & " " & gmapright_lon & " " & gmapleft_lon)
@@ -46,9 +46,9 @@ Partial Public Class frmmain
         Try
 
 
-            Dim gmapleft_lat = Me.GMap1.FromLocalToLatLng(Me.GMap1.Left, Me.GMap1.Top).Lat
-            Dim gmapbottom_lat = Me.GMap1.FromLocalToLatLng(Me.GMap1.Left, Me.GMap1.Height).Lat
-            Dim gmapleft_lon = Me.GMap1.FromLocalToLatLng(Me.GMap1.Left, Me.GMap1.Top).Lng
+            Dim gmapleft_lat = Me.GMap1.FromLocalToLatLng(0, 0).Lat
+            Dim gmapbottom_lat = Me.GMap1.FromLocalToLatLng(0, Me.GMap1.Height).Lat
+            Dim gmapleft_lon = Me.GMap1.FromLocalToLatLng(0, 0).Lng
             Dim gmapright_lon = Me.GMap1.FromLocalToLatLng(Me.GMap1.Width, Me.GMap1.Width).Lng
 
             Debug.Print(gmapleft_lat & " " & gmapbottom_lat & " " & gmapright_lon & " " & gmapleft_lon)
@@ -104,7 +104,12 @@ Partial Public Class frmmain
         ' A cancelled or whitespace-only entry returns blank, so no folder is made. The folder
         ' name itself is not trimmed.
         If Len(Trim(ordnerName)) > 0 Then
-            MkDir(My.Settings.Datapfad & "\" & ordnerName)
+            ' A folder that exists already, or a name the system refuses, is reported.
+            Try
+                MkDir(My.Settings.Datapfad & "\" & ordnerName)
+            Catch ex As Exception
+                MsgBox(Err.Description)
+            End Try
         End If
 
     End Sub

@@ -17,8 +17,6 @@ Public Class AlbumTests
         Run(Sub()
                 File.Delete(Path.Combine(Application.StartupPath, "Gruppen.txt"))
                 Main.AlbumÖffnenToolStripMenuItem.PerformClick()
-                Formen.frmalbum.Close()
-                Main.AlbumÖffnenToolStripMenuItem.PerformClick()
                 Dim album As frmalbum = Formen.frmalbum
                 Assert.Equal({"Allgemein", "Privat"}, album.cmbGRUPPE.Items.Cast(Of String).ToArray())
                 Main.OFD.FileName = Jpeg(Path.Combine(Daten, "see.jpg"), "2020:05:01 12:00:00", 49.5, 8.25)
@@ -33,8 +31,12 @@ Public Class AlbumTests
                 Dim name As String = "00_Allgemein+Bruecke_am_See#49!5_8!25.jpg"
                 Assert.True(File.Exists(Path.Combine(allgemein, name)))
                 Assert.Equal({name}, Namen(album).ToArray())
+                ' With Autoanpassung der Karte, a click on the photo's name moves the map and puts the marker on the photo.
+                Main.JaToolStripMenuItem.PerformClick()
                 album.cmbfilter.SelectedItem = "*"
-                album.DG.CurrentCell = album.DG.Item(0, Namen(album).IndexOf(name))
+                album.DG.CurrentCell = album.DG.Item(1, Namen(album).IndexOf(name))
+                Main.NeinToolStripMenuItem.PerformClick()
+                Assert.Equal(8.25, Trackalyzer_Values.TOP_POI.Markers(0).Position.Lng, 6)
                 album.Button2.PerformClick()
                 Assert.Equal(49.5, Trackalyzer_Values.TOP_POI.Markers(0).Position.Lat, 6)
                 album.ToolStripButton5.PerformClick()
@@ -76,7 +78,7 @@ Public Class AlbumTests
         Dim allgemein As String = Path.Combine(Daten, "Allgemein")
         Run(Sub()
                 GpxDatei(Path.Combine("Allgemein", "albtour.gpx"), 3)
-                Jpeg(Path.Combine(allgemein, "albtour+Bank#49!001_8!5.jpg"), "2020:05:01 10:00:10")
+                Jpeg(Path.Combine(allgemein, "albtour+Bank#49!100_8!5.jpg"), "2020:05:01 10:00:10")
                 ' Groups whose photos the folder lists mixed up.
                 Dim gruppen As New List(Of String)
                 For i As Integer = 1 To 3

@@ -42,6 +42,10 @@ Public Class BearbeitenTests
                 Assert.Equal(ziel, CDbl(Val(Main.DG.Item(1, 8).Value)), 6)
                 Trackalyzer_Values.CurrentMarkerId = 2
                 Main.LöscheTrackVorDiesemPunktToolStripMenuItem.PerformClick()
+                ' A cell still in edit mode is taken over when editing ends.
+                Main.DG.CurrentCell = Main.DG.Item(3, 9)
+                Main.DG.BeginEdit(True)
+                Main.DG.EditingControl.Text = "250"
                 Main.TSMPTrackBeenden.PerformClick()
                 ' Kept: rows 3, 4, 5, 7, 8 and 9.
                 Assert.Equal(6, Main.DG.Rows.Count - 1)
@@ -49,6 +53,7 @@ Public Class BearbeitenTests
                 Assert.Equal("Gipfel", Main.DG.Item(9, 1).Value)
                 Assert.Equal(Format(ziel, "0.000"), Breite(4))
                 Assert.Equal("Ende", Main.DG.Item(9, 5).Value)
+                Assert.Equal("250", Main.DG.Item(3, 5).Value)
             End Sub, "Gipfel", "", "Gipfel Kreuz", "Ende", "Ja")
     End Sub
 
@@ -90,6 +95,7 @@ Public Class BearbeitenTests
                 Main.RouteSpeichernToolStripMenuItem.PerformClick()
                 Dim route As String = File.ReadAllText(Main.SFD.FileName)
                 Assert.Contains("<name>Runde</name>", route)
+                Assert.Contains("<time>" & Date.Today.ToString("yyyy-MM-dd") & "T00:00:00Z</time>", route)
                 Assert.Equal(3, route.Split({"<rtept lat='"}, StringSplitOptions.None).Length - 1)
                 Assert.Contains("<rtept lat='49' lon='8.5'>", route)
             End Sub, "", "Runde", "")

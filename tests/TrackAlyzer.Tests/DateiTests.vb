@@ -17,6 +17,13 @@ Public Class DateiTests
                 Assert.Equal("2020-05-01 10:00:20", Main.DG.Item(0, 2).Value)
                 Assert.Equal(0.2224, Trackalyzer_Values.Distance_TOTAL, 3)
                 Assert.Equal(3, Trackalyzer_Values.TOP_TRACKS.Routes(0).Points.Count)
+                ' A sentence cut short is reported; its file is closed, so the next import reads.
+                File.WriteAllLines(Path.Combine(Daten, "kurz.nmea"), {"$GPRMC,100000,A"})
+                Main.OFD.FileName = Path.Combine(Daten, "kurz.nmea")
+                Main.NMEAToolStripMenuItem.PerformClick()
+                Main.OFD.FileName = datei
+                Main.NMEAToolStripMenuItem.PerformClick()
+                Assert.Equal(3, Main.DG.Rows.Count - 1)
             End Sub)
     End Sub
 
@@ -34,8 +41,11 @@ Public Class DateiTests
                 Assert.Equal(5, Main.dg2.Item(1, 3).Value)
                 Assert.Equal(tempo / 10, CDbl(Main.DG.Item(7, 1).Value), 6)
                 Assert.Equal(0.0, CDbl(Main.DG.Item(7, 4).Value), 4)
-                ' South and west give negative numbers.
+                ' South and west give negative numbers, also where the decimal separator is a dot.
+                Dim kultur As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
                 Main.ToolStripButton6.PerformClick()
+                Threading.Thread.CurrentThread.CurrentCulture = kultur
                 Assert.Equal(-33.85, Main.GMap1.Position.Lat, 5)
                 Assert.Equal(-70.65, Main.GMap1.Position.Lng, 5)
             End Sub, "", "", "S33 51.000; W070 39.000")
@@ -45,10 +55,11 @@ Public Class DateiTests
     Public Sub SpeichernUnterUndOeffnen()
         Starten()
         Run(Sub()
-                ' The file type comes from the file name, also in a folder whose name has a dot.
-                Dim ordner As String = Path.Combine(Daten, "max.muster")
+                ' The file type comes from the file name, also in a folder whose name has a dot and a space.
+                Dim ordner As String = Path.Combine(Daten, "max. muster")
                 Directory.CreateDirectory(ordner)
                 GpxLaden(GpxDatei("speichern.gpx", 4))
+                Main.DG.Item(9, 1).Value = "Weg & Steg <1>"
                 For Each endung As String In {"gpx", "tal", "csv"}
                     Main.SFD.FileName = Path.Combine(ordner, "kopie." & endung)
                     Main.SpeichernUnterToolStripMenuItem.PerformClick()
@@ -56,6 +67,13 @@ Public Class DateiTests
                 Next
                 Assert.Contains("<trkpt lat='49.003' lon='8.5'>", File.ReadAllText(Path.Combine(ordner, "kopie.gpx")))
                 Assert.Equal(5, File.ReadAllLines(Path.Combine(ordner, "kopie.csv")).Length)
+                ' A cancelled dialog saves nothing.
+                File.Delete(Main.SFD.FileName)
+                Main.SpeichernUnterToolStripMenuItem.PerformClick()
+                Assert.False(File.Exists(Main.SFD.FileName))
+                ' The description is read back as written.
+                Main.ReadGPX(Path.Combine(ordner, "kopie.gpx"))
+                Assert.Equal("Weg & Steg <1>", Main.DG.Item(9, 3).Value)
                 Main.NeuToolStripMenuItem.PerformClick()
                 Assert.Equal(0, Main.DG.Rows.Count - 1)
                 Assert.Equal(0, Trackalyzer_Values.TOP_TRACKS.Routes.Count)
@@ -68,6 +86,15 @@ Public Class DateiTests
                 Main.DG.Rows.RemoveAt(3)
                 Main.SpeichernToolStripMenuItem.PerformClick()
                 Assert.Equal(4, File.ReadAllLines(Path.Combine(ordner, "kopie.tal")).Length)
-            End Sub, "", "", "", "", "Ja", "", "Ja")
+                ' A file with a line cut short is reported and closed again.
+                File.AppendAllText(Path.Combine(ordner, "kopie.tal"), "2020-05-01 10:00:40;49,004" & vbCrLf)
+                Main.ÖffnenToolStripMenuItem.PerformClick()
+                File.Delete(Path.Combine(ordner, "kopie.tal"))
+                ' A cancelled import keeps the track.
+                GpxLaden(GpxDatei("weg.gpx", 2))
+                File.Delete(Main.OFD.FileName)
+                Main.ToolStripButton3.PerformClick()
+                Assert.Equal(2, Main.DG.Rows.Count - 1)
+            End Sub, "", "", "", "Abbrechen", "Ja", "", "", "Ja", "", "", "Abbrechen")
     End Sub
 End Class

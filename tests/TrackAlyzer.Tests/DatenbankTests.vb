@@ -93,6 +93,7 @@ Public Class DatenbankTests
                 ' Track als html: each photo of the track with a map snapshot.
                 Dim db As frmdatabase = Formen.frmdatabase
                 Jpeg(Path.Combine(allgemein, "0_dbtour+Gipfel#49!002_8!5.jpg"), "2020:05:01 10:00:20")
+                File.WriteAllText(Path.Combine(allgemein, "dbtourlang.gpx"), "")
                 Dim export As String = Path.Combine(Daten, "export")
                 Directory.CreateDirectory(export)
                 Waehlen(db, 0)
@@ -102,12 +103,13 @@ Public Class DatenbankTests
                 Assert.Contains("Gipfel", html)
                 Assert.True(File.Exists(Path.Combine(export, "BILD_1.jpg")))
                 Assert.True(File.Exists(Path.Combine(export, "MAP_1.jpg")))
-                ' Löschen removes the track's files and its entry.
+                ' Löschen removes the track's files and its entry, and no file of another name.
                 Waehlen(db, 0)
                 db.ToolStripButton3.PerformClick()
                 Assert.Equal(1, Tracks(db))
                 Assert.False(File.Exists(Path.Combine(allgemein, "0_dbtour.gpx")))
                 Assert.False(File.Exists(Path.Combine(allgemein, "0_dbtour+Gipfel#49!002_8!5.jpg")))
+                Assert.True(File.Exists(Path.Combine(allgemein, "dbtourlang.gpx")))
                 Assert.DoesNotContain("dbtour", File.ReadAllText(Path.Combine(allgemein, "TrackDataBase.xml")))
                 db.Close()
             End Sub, "", "Nein", "Ja")

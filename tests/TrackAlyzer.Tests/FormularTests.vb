@@ -32,6 +32,9 @@ Public Class FormularTests
                     Formen.frmsettings.Close()
                     Trackalyzer_FileSystem.ReadCFG()
                     Assert.Equal("m", Trackalyzer_Values.ss.Entfernung)
+                    ' A cfg.txt cut short is reported and closed, so the settings are written again below.
+                    File.WriteAllLines(Path.Combine(Application.StartupPath, "cfg.txt"), {"N49 0.000", "E008 30.000"})
+                    Trackalyzer_FileSystem.ReadCFG()
                 Finally
                     Einheit("km")
                 End Try

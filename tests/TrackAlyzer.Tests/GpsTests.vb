@@ -8,11 +8,12 @@ Public Class GpsTests
         Run(Sub()
                 Dim gps As frmGPS = Formen.frmGPS
                 gps.Show()
-                ' Connecting adds the GPS marker, then opening the port fails: no serial device here.
-                Try
-                    gps.Button1.PerformClick()
-                Catch ex As Exception
-                End Try
+                ' Connecting without a serial device here fails with a message and adds no GPS marker; the lines
+                ' below are those a connected receiver sends, with the marker that connecting adds.
+                gps.cmbport.Text = "/dev/ttyGIBTESNICHT"
+                gps.Button1.PerformClick()
+                Assert.Equal(0, Trackalyzer_Values.TOP_GPS.Markers.Count)
+                Trackalyzer_Values.TOP_GPS.Markers.Add(Trackalyzer_Values.GPSMarker)
                 gps.txtlog.Text = "$GPGSA,A,3,04,05,,09,12,,,24,,,,,2.5,1.3,2.1*39"
                 Assert.Equal("3", gps.txtfix.Text)
                 For i As Integer = 0 To 20
@@ -26,13 +27,17 @@ Public Class GpsTests
                 Assert.Equal("1", gps.txtfix2.Text)
                 Assert.Equal(48.1173, Trackalyzer_Values.GPSMarker.Position.Lat, 4)
                 Assert.Equal(21, Trackalyzer_Values.TOP_GPS.Routes(Trackalyzer_Values.TOP_GPS.Routes.Count - 1).Points.Count)
+                ' A position line without fix has empty coordinates: it is counted and moves nothing.
+                gps.txtlog.Text = "$GPGGA,123621,,,,,0,00,,,M,,M,,*47"
+                Assert.Equal("0", gps.txtfix2.Text)
+                Assert.Equal(48.1173, Trackalyzer_Values.GPSMarker.Position.Lat, 4)
                 gps.txtlog.Text = "$PSRF150,1*3E"
-                Assert.Equal("23", gps.txtcount.Text)
+                Assert.Equal("24", gps.txtcount.Text)
                 Assert.True(gps.Button3.Enabled)
                 gps.Button3.PerformClick()
                 Assert.Equal(22, Main.DG.Rows.Count - 1)
                 Assert.StartsWith("Durchschnitt: 48", CStr(Main.DG.Item(9, 21).Value))
                 gps.Close()
-            End Sub, "Ja")
+            End Sub, "", "Ja")
     End Sub
 End Class

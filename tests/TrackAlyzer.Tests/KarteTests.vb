@@ -3,12 +3,13 @@ Imports TrackAlyzer
 
 Public Class KarteTests
 
-    ''' <summary>Eleven points 0.001° apart, edited with a marker on each; the 200 px high view at zoom 16 shows 49.004 to 49.006.</summary>
+    ''' <summary>Eleven points 0.001° apart, edited with a marker on each; the 200 px high view at zoom 16, 40 px down its panel, shows 49.004 to 49.006.</summary>
     Private Sub BearbeitungMitAusschnitt()
         GpxLaden(GpxDatei("karte.gpx", 11))
         Main.TSMPtrackStarten.PerformClick()
         Formen.frmedit.cmbm.Text = "1"
         Formen.frmedit.Button1.PerformClick()
+        Main.GMap1.Location = New Point(3, 40)
         Main.GMap1.Size = New Size(400, 200)
         Main.GMap1.Position = New GMap.NET.PointLatLng(49.005, 8.5)
         Main.GMap1.Zoom = 16

@@ -27,15 +27,21 @@ Public Class MenueTests
                 Assert.Equal(Daten & "\Allgemein\TrackDataBase.xml", Trackalyzer_Values.Databasefile)
                 Main.NeuToolStripMenuItem2.PerformClick()
                 Assert.True(Directory.Exists(Path.Combine(Daten, "Neu1")))
+                ' A folder that is there already is reported.
+                Main.NeuToolStripMenuItem2.PerformClick()
                 ' Datenpfad Einstellen saves the folder for the next start and makes its "Allgemein".
                 Main.FOD.SelectedPath = Path.Combine(Daten, "Neu1")
                 Main.DatenpfadEinstellenToolStripMenuItem.PerformClick()
                 Assert.True(Directory.Exists(Path.Combine(Daten, "Neu1", "Allgemein")))
                 Assert.Equal(Path.Combine(Daten, "Neu1"), TrackAlyzer.My.MySettings.Default.Datapfad)
+                ' Cancelled, the folder stays.
+                Main.FOD.SelectedPath = Daten
+                Main.DatenpfadEinstellenToolStripMenuItem.PerformClick()
+                Assert.Equal(Path.Combine(Daten, "Neu1"), TrackAlyzer.My.MySettings.Default.Datapfad)
                 TrackAlyzer.My.MySettings.Default.Datapfad = Daten
                 TrackAlyzer.My.MySettings.Default.Save()
                 Main.AllgemeinToolStripMenuItem.PerformClick()
-            End Sub, "", "", "Neu1", "", "", "")
+            End Sub, "", "", "Neu1", "Neu1", "", "", "", "Abbrechen")
     End Sub
 
     <Fact>
@@ -106,7 +112,11 @@ Public Class MenueTests
                     Assert.Equal(Main.GMap1.Width, karte.Width)
                     Assert.Equal(Main.GR1.Width, diagramm.Width)
                 End Using
-            End Sub, "", "Ja", "")
+                ' Cancelled, the dialog's name from before is not written.
+                File.Delete(Main.SFD.FileName)
+                Main.KartenansichtSpeichernToolStripMenuItem.PerformClick()
+                Assert.False(File.Exists(Main.SFD.FileName))
+            End Sub, "", "Ja", "", "Abbrechen")
     End Sub
 
     <Fact>

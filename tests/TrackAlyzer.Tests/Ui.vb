@@ -24,7 +24,7 @@ Friend Module Ui
         End Get
     End Property
 
-    ''' <summary>Runs the action on the UI thread; queued answers go to the dialogs it opens ("Ja", "Nein" or an input text).</summary>
+    ''' <summary>Runs the action on the UI thread; queued answers go to the dialogs it opens ("Ja", "Nein", "Abbrechen" or an input text).</summary>
     Public Sub Run(action As Action, ParamArray answers As String())
         SyncLock Antworten
             If Host Is Nothing Then Start()
@@ -68,7 +68,8 @@ Friend Module Ui
             ' Mono's file dialog (its MWFFileView) makes thumbnails of its folder's pictures on a thread of its own;
             ' closing the dialog while that thread works deadlocks the UI thread. So it is answered only once it has
             ' been open 1.5 s, counted anew at each showing.
-            If Alle(f).Exists(Function(c) c.GetType().Name = "MWFFileView") Then
+            Dim dateiDialog As Boolean = Alle(f).Exists(Function(c) c.GetType().Name = "MWFFileView")
+            If dateiDialog Then
                 If Not Geoeffnet.ContainsKey(f) Then Geoeffnet(f) = Now
                 If Now < Geoeffnet(f).AddSeconds(1.5) Then Continue For
                 Geoeffnet.Remove(f)
@@ -77,9 +78,16 @@ Friend Module Ui
             Dim antwort As String = If(Antworten.Count > 0, Antworten.Dequeue(), "")
             Dim textFeld As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If textFeld IsNot Nothing Then Meldungen.Add(CStr(textFeld.GetValue(f)))
-            Dim ziel As DialogResult = If(antwort = "Nein", DialogResult.No, If(antwort = "Ja", DialogResult.Yes, DialogResult.OK))
+            Dim ziel As DialogResult = If(antwort = "Nein", DialogResult.No, If(antwort = "Ja", DialogResult.Yes, If(antwort = "Abbrechen", DialogResult.Cancel, DialogResult.OK)))
+            If dateiDialog AndAlso ziel = DialogResult.OK Then
+                ' Mono's file dialog answers OK only through its own button, which takes the preset file name as a
+                ' user's click does; clicked after this tick, so a question it asks is answered too.
+                Dim ok As Button = CType(f.AcceptButton, Button)
+                f.BeginInvoke(New Action(AddressOf ok.PerformClick))
+                Continue For
+            End If
             For Each c As Control In Alle(f)
-                If TypeOf c Is TextBox AndAlso antwort <> "Ja" AndAlso antwort <> "Nein" Then c.Text = antwort
+                If TypeOf c Is TextBox AndAlso ziel = DialogResult.OK Then c.Text = antwort
             Next
             f.DialogResult = ziel
         Next
