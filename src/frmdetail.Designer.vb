@@ -29,7 +29,7 @@ Partial Class frmdetail
         Me.Label3 = New System.Windows.Forms.Label
         Me.txtcor1 = New System.Windows.Forms.TextBox
         Me.txtcor2 = New System.Windows.Forms.TextBox
-        Me.beaffgbaeR = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
         Me.TextBox1 = New System.Windows.Forms.TextBox
         Me.Label4 = New System.Windows.Forms.Label
         Me.txtstrecke = New System.Windows.Forms.TextBox
@@ -97,14 +97,14 @@ Partial Class frmdetail
         Me.txtcor2.Size = New System.Drawing.Size(187, 20)
         Me.txtcor2.TabIndex = 6
         '
-        'beaffgbaeR
+        'Label6
         '
-        Me.beaffgbaeR.AutoSize = True
-        Me.beaffgbaeR.Location = New System.Drawing.Point(43, 144)
-        Me.beaffgbaeR.Name = "beaffgbaeR"
-        Me.beaffgbaeR.Size = New System.Drawing.Size(33, 13)
-        Me.beaffgbaeR.TabIndex = 8
-        Me.beaffgbaeR.Text = "Höhe"
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(43, 144)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(33, 13)
+        Me.Label6.TabIndex = 8
+        Me.Label6.Text = "Höhe"
         '
         'TextBox1
         '
@@ -167,7 +167,7 @@ Partial Class frmdetail
         Me.Controls.Add(Me.txtbeschreibung)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.txtstrecke)
-        Me.Controls.Add(Me.beaffgbaeR)
+        Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.txtcor2)
         Me.Controls.Add(Me.Label3)
@@ -190,7 +190,7 @@ Partial Class frmdetail
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents txtcor1 As System.Windows.Forms.TextBox
     Friend WithEvents txtcor2 As System.Windows.Forms.TextBox
-    Friend WithEvents beaffgbaeR As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents txtstrecke As System.Windows.Forms.TextBox

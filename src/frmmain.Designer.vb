@@ -81,16 +81,16 @@ Partial Class frmmain
         Me.LizenzAnzeigenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.KartentypToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OSMToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.GoogleSatelitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BingToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GoogleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MmmToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SateliteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ÜberToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DatenpfadEinstellenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AutoanpassungDerKarteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.JaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NeinToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OrdnerAnzeigenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.TttToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InitMapToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsstatus = New System.Windows.Forms.ToolStripMenuItem()
         Me.TrackbearbeitungBeendenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsgps = New System.Windows.Forms.ToolStripMenuItem()
@@ -632,7 +632,7 @@ Partial Class frmmain
         '
         'EinstellungenToolStripMenuItem
         '
-        Me.EinstellungenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EinstellungenToolStripMenuItem1, Me.LizenzToolStripMenuItem, Me.KartentypToolStripMenuItem, Me.ÜberToolStripMenuItem, Me.DatenpfadEinstellenToolStripMenuItem, Me.AutoanpassungDerKarteToolStripMenuItem, Me.OrdnerAnzeigenToolStripMenuItem, Me.TttToolStripMenuItem})
+        Me.EinstellungenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EinstellungenToolStripMenuItem1, Me.LizenzToolStripMenuItem, Me.KartentypToolStripMenuItem, Me.ÜberToolStripMenuItem, Me.DatenpfadEinstellenToolStripMenuItem, Me.AutoanpassungDerKarteToolStripMenuItem, Me.OrdnerAnzeigenToolStripMenuItem, Me.InitMapToolStripMenuItem})
         Me.EinstellungenToolStripMenuItem.Name = "EinstellungenToolStripMenuItem"
         Me.EinstellungenToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
         Me.EinstellungenToolStripMenuItem.Text = "System"
@@ -669,7 +669,7 @@ Partial Class frmmain
         '
         'KartentypToolStripMenuItem
         '
-        Me.KartentypToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OSMToolStripMenuItem, Me.GoogleSatelitToolStripMenuItem, Me.GoogleToolStripMenuItem, Me.MmmToolStripMenuItem})
+        Me.KartentypToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OSMToolStripMenuItem, Me.BingToolStripMenuItem, Me.GoogleToolStripMenuItem, Me.SateliteToolStripMenuItem})
         Me.KartentypToolStripMenuItem.Name = "KartentypToolStripMenuItem"
         Me.KartentypToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
         Me.KartentypToolStripMenuItem.Text = "Kartentyp"
@@ -680,11 +680,11 @@ Partial Class frmmain
         Me.OSMToolStripMenuItem.Size = New System.Drawing.Size(112, 22)
         Me.OSMToolStripMenuItem.Text = "OSM"
         '
-        'GoogleSatelitToolStripMenuItem
+        'BingToolStripMenuItem
         '
-        Me.GoogleSatelitToolStripMenuItem.Name = "GoogleSatelitToolStripMenuItem"
-        Me.GoogleSatelitToolStripMenuItem.Size = New System.Drawing.Size(112, 22)
-        Me.GoogleSatelitToolStripMenuItem.Text = "Bing"
+        Me.BingToolStripMenuItem.Name = "BingToolStripMenuItem"
+        Me.BingToolStripMenuItem.Size = New System.Drawing.Size(112, 22)
+        Me.BingToolStripMenuItem.Text = "Bing"
         '
         'GoogleToolStripMenuItem
         '
@@ -692,11 +692,11 @@ Partial Class frmmain
         Me.GoogleToolStripMenuItem.Size = New System.Drawing.Size(112, 22)
         Me.GoogleToolStripMenuItem.Text = "Google"
         '
-        'MmmToolStripMenuItem
+        'SateliteToolStripMenuItem
         '
-        Me.MmmToolStripMenuItem.Name = "MmmToolStripMenuItem"
-        Me.MmmToolStripMenuItem.Size = New System.Drawing.Size(112, 22)
-        Me.MmmToolStripMenuItem.Text = "Satelite"
+        Me.SateliteToolStripMenuItem.Name = "SateliteToolStripMenuItem"
+        Me.SateliteToolStripMenuItem.Size = New System.Drawing.Size(112, 22)
+        Me.SateliteToolStripMenuItem.Text = "Satelite"
         '
         'ÜberToolStripMenuItem
         '
@@ -739,11 +739,11 @@ Partial Class frmmain
         Me.OrdnerAnzeigenToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
         Me.OrdnerAnzeigenToolStripMenuItem.Text = "Ordner Anzeigen"
         '
-        'TttToolStripMenuItem
+        'InitMapToolStripMenuItem
         '
-        Me.TttToolStripMenuItem.Name = "TttToolStripMenuItem"
-        Me.TttToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
-        Me.TttToolStripMenuItem.Text = "Init Map"
+        Me.InitMapToolStripMenuItem.Name = "InitMapToolStripMenuItem"
+        Me.InitMapToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
+        Me.InitMapToolStripMenuItem.Text = "Init Map"
         '
         'tsstatus
         '

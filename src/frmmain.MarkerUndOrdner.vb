@@ -149,11 +149,11 @@ Partial Public Class frmmain
 
     End Sub
 
-    Private Sub TttToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TttToolStripMenuItem.Click
+    Private Sub InitMapToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InitMapToolStripMenuItem.Click
         Initial_Map()
     End Sub
 
-    Private Sub MmmToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MmmToolStripMenuItem.Click
+    Private Sub SateliteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SateliteToolStripMenuItem.Click
         GMap1.MapProvider = BingHybridMapProvider.Instance
     End Sub
 

@@ -423,7 +423,7 @@ err_:
         GMap1.MapProvider = GMap.NET.MapProviders.OpenCycleMapProvider.Instance
     End Sub
 
-    Private Sub GoogleSatelitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoogleSatelitToolStripMenuItem.Click
+    Private Sub BingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BingToolStripMenuItem.Click
         GMap1.MapProvider = GMap.NET.MapProviders.OpenStreet4UMapProvider.Instance
     End Sub
 

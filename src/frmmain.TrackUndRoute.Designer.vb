@@ -36,7 +36,7 @@ Partial Class frmmain
     Friend WithEvents DetailToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents KartentypToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OSMToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GoogleSatelitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ÜberToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ÖffnenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton

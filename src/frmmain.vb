@@ -79,8 +79,8 @@ Partial Public Class frmmain
     Friend WithEvents NeuToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TrackDerDatenbankHinzufügenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TttToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MmmToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InitMapToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SateliteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LöscheNichtSichtbareMarkerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>

@@ -26,7 +26,7 @@ Public Class frmsettings
         End If
         WriteSettings()
         ReadCFG()
-        frmmain.TttToolStripMenuItem.PerformClick()
+        frmmain.InitMapToolStripMenuItem.PerformClick()
         Me.Close()
     End Sub
 

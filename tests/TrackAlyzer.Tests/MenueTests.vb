@@ -154,7 +154,7 @@ Public Class MenueTests
     Public Sub KartentypWaehlen()
         Starten()
         Run(Sub()
-                Main.MmmToolStripMenuItem.PerformClick()
+                Main.SateliteToolStripMenuItem.PerformClick()
                 Assert.Same(GMap.NET.MapProviders.BingHybridMapProvider.Instance, Main.GMap1.MapProvider)
                 Main.GoogleToolStripMenuItem.PerformClick()
                 Assert.Same(GMap.NET.MapProviders.GoogleMapProvider.Instance, Main.GMap1.MapProvider)
