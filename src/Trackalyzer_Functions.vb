@@ -6,8 +6,8 @@ Module Trackalyzer_Functions
     Public Function Teil1(ByVal TEXT As String, ByVal TRENNER As String) As String
         On Error GoTo L0
         Dim LängeText As Integer = Len(TEXT)
-        Dim Trennungundsoweiter As Integer = InStr(1, TEXT, TRENNER)
-        Teil1 = Mid(TEXT, 1, Trennungundsoweiter - 1)
+        Dim PosTrenner As Integer = InStr(1, TEXT, TRENNER)
+        Teil1 = Mid(TEXT, 1, PosTrenner - 1)
         Exit Function
 L0:
         Return False
@@ -20,8 +20,8 @@ L0:
     Public Function Teil2(ByVal TEXT As String, ByVal TRENNER As String) As String
         On Error GoTo L0
         Dim LängeText As Integer = Len(TEXT)
-        Dim Trennungundsoweiter As Integer = InStr(1, TEXT, TRENNER)
-        Teil2 = Right(TEXT, LängeText - Trennungundsoweiter)
+        Dim PosTrenner As Integer = InStr(1, TEXT, TRENNER)
+        Teil2 = Right(TEXT, LängeText - PosTrenner)
         Exit Function
 L0:
         Return False

@@ -17,37 +17,37 @@ Public Class frmAddRef
             Dim nsmgr2 As New XmlNamespaceManager(xml.NameTable)
             nsmgr2.AddNamespace("xmlns:nsgpx", "http://www.topografix.com/GPX/1/0")
 
-            Dim datum As String
-            Dim time As String
+            Dim ID As String
+            Dim lat As String
             Dim dist As String
             Dim speed As String
-            Dim erzeuger As String
+            Dim lon As String
             For Each node As XmlNode In xml.SelectNodes("/Tracks/Track")
                 ' Attributes are read by position, so their order in the database file matters;
                 ' index 1 holds the travel mode.
-                datum = node.Attributes.Item(0).Value
+                ID = node.Attributes.Item(0).Value
                 Dim modus As String = node.Attributes.Item(1).Value
-                time = node.Attributes.Item(2).Value
-                erzeuger = node.Attributes.Item(3).Value
+                lat = node.Attributes.Item(2).Value
+                lon = node.Attributes.Item(3).Value
                 ' For a missing child element SelectSingleNode returns Nothing and InnerText then
                 ' throws, ending the loop with only the rows added so far.
-                Dim trid As String = node.SelectSingleNode("Name").InnerText
+                Dim strname As String = node.SelectSingleNode("Name").InnerText
                 Dim strdat As String = node.SelectSingleNode("Datum").InnerText
                 Dim strdatei As String = node.SelectSingleNode("Datei").InnerText
                 Dim strdesc As String = node.SelectSingleNode("desc").InnerText
-                Dim idmax As String = node.SelectSingleNode("Bilder").InnerText
+                Dim strbilder As String = node.SelectSingleNode("Bilder").InnerText
                 dist = node.SelectSingleNode("distance").InnerText
                 speed = node.SelectSingleNode("speed").InnerText
-                Dim strztr As String = node.SelectSingleNode("Zeit").InnerText
+                Dim strzeit As String = node.SelectSingleNode("Zeit").InnerText
                 ' Modes other than m, a and f add no row.
                 If modus = "m" Then
-                    dg.Rows.Add(schiffbildIco, trid, strdatei)
+                    dg.Rows.Add(schiffbildIco, strname, strdatei)
                 End If
                 If modus = "a" Then
-                    dg.Rows.Add(carbildIco, trid, strdatei)
+                    dg.Rows.Add(carbildIco, strname, strdatei)
                 End If
                 If modus = "f" Then
-                    dg.Rows.Add(fussbildIco, trid, strdatei)
+                    dg.Rows.Add(fussbildIco, strname, strdatei)
                 End If
 
             Next

@@ -43,7 +43,7 @@ Public Class frmBilder
             Dim DatumDiffBild As Date
             Dim DatumDiffGPX As Date
             Dim FilenameBild As String
-            Dim mycreatetime As String
+            Dim newFilenamePrefix As String
             Dim newFilename As String
             Dim secdiff As Double
             Dim imgcount As Integer
@@ -79,11 +79,11 @@ Public Class frmBilder
                                 ' in ascending time order.
                                 If secdiff >= 0 Then
                                     FilenameBild = Teil1(Path.GetFileName(DG.Item(1, i).Value), ".")
-                                    mycreatetime = Teil1(Filename, ".") & "+" & FilenameBild & "#"
+                                    newFilenamePrefix = Teil1(Filename, ".") & "+" & FilenameBild & "#"
                                     ' Track "tour.gpx", photo "IMG1.jpg" and point 48.1 / 11,5
                                     ' give "tour+IMG1#48!1_11!5". Both separators become "!",
                                     ' which leaves ".jpg" as the only dot.
-                                    newFilename = mycreatetime & Replace(Replace(frmmain.DG.Item(1, j).Value, ",", "!"), ".", "!") & "_" & Replace(Replace(frmmain.DG.Item(2, j).Value, ",", "!"), ".", "!")
+                                    newFilename = newFilenamePrefix & Replace(Replace(frmmain.DG.Item(1, j).Value, ",", "!"), ".", "!") & "_" & Replace(Replace(frmmain.DG.Item(2, j).Value, ",", "!"), ".", "!")
                                     frmmain.DG.Item(12, j).Value = newFilename & ".jpg"
                                     FileSystem.FileCopy(DG.Item(1, i).Value, Trackalyzer_Values.DataPfad & "\" & newFilename & ".jpg")
                                     imgcount = imgcount + 1

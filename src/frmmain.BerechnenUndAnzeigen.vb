@@ -17,10 +17,10 @@ Partial Public Class frmmain
         Dim i As Integer
         Dim dis As Double
         Dim scal As String
-        Dim dis_dir As Double
+        Dim mGeschw As Double
         Dim delta_time As String
         Dim delta_secound As Double
-        Dim Geschw As Double, dGeschw As Double, iGeschw As Double
+        Dim Beschl As Double, dGeschw As Double, dZeit As Double
         Dim mcount As Double
         Dim txt As String
 
@@ -77,23 +77,23 @@ Partial Public Class frmmain
                 If i > 0 Then
                     dGeschw = MakeZahl(DG.Item(6, i).Value) - MakeZahl(DG.Item(6, (i - 1)).Value)
 
-                    iGeschw = MakeZahl(DG.Item(5, i).Value)
+                    dZeit = MakeZahl(DG.Item(5, i).Value)
 
                     ' Dividing by zero seconds gives NaN or Infinity. Only NaN is cleared later.
-                    Geschw = dGeschw / iGeschw
+                    Beschl = dGeschw / dZeit
                 End If
 
                 ' Only speeds above 0.03 count toward the average moving speed, so standing points
                 ' are left out.
                 If MakeZahl(DG.Item(6, i).Value) > 0.03 Then
-                    dis_dir = dis_dir + MakeZahl(DG.Item(6, i).Value)
+                    mGeschw = mGeschw + MakeZahl(DG.Item(6, i).Value)
                     mcount = mcount + 1
                 End If
 
-                If Double.IsNaN(Geschw) Then
-                    Geschw = 0
+                If Double.IsNaN(Beschl) Then
+                    Beschl = 0
                 End If
-                DG.Item(7, i).Value = Geschw
+                DG.Item(7, i).Value = Beschl
 
                 If Double.IsNaN(DG.Item(6, i).Value) Or Double.IsInfinity(DG.Item(6, i).Value) Then
                     DG.Item(6, i).Value = 0
@@ -109,7 +109,7 @@ Partial Public Class frmmain
         Next
 
         ' The sum is divided by the count. Speeds summing to 30 over 4 rows give 7.5.
-        dis_dir = dis_dir / mcount
+        mGeschw = mGeschw / mcount
         ' This is the straight line from row 0 to the last looped row, whether or not those rows
         ' have a time.
         Distance_DIRECT = CalcDistance(MakeZahl(DG.Item(1, 0).Value), MakeZahl(DG.Item(2, 0).Value), MakeZahl(DG.Item(1, DG.Rows.Count - 2).Value), MakeZahl(DG.Item(2, DG.Rows.Count - 2).Value))
@@ -140,14 +140,14 @@ Partial Public Class frmmain
         End If
 
         If box = True Then
-            MsgBox("Track wurde importiert: " & vbCrLf & "Strecke Total:  " & Format(Distance_TOTAL, "0.000") & txt & vbCrLf & "Strecke Direkt: " & Format(Distance_DIRECT, "0.000") & txt & vbCrLf & "Durchschn. Geschw. in Fahrt: " & Format(dis_dir, "0.000") & scal & vbCrLf & "Zeit total:     " & Zeit_TOTAL)
+            MsgBox("Track wurde importiert: " & vbCrLf & "Strecke Total:  " & Format(Distance_TOTAL, "0.000") & txt & vbCrLf & "Strecke Direkt: " & Format(Distance_DIRECT, "0.000") & txt & vbCrLf & "Durchschn. Geschw. in Fahrt: " & Format(mGeschw, "0.000") & scal & vbCrLf & "Zeit total:     " & Zeit_TOTAL)
         End If
 
         dg2.Rows.Add("Strecke total:", Format(Distance_TOTAL, "0.000") & txt)
         dg2.Rows.Add("Strecke direkt:", Format(Distance_DIRECT, "0.000") & txt)
         dg2.Rows.Add("Zeit total:", Zeit_TOTAL)
         dg2.Rows.Add("Trackpunkte:", DG.Rows.Count - 1)
-        dg2.Rows.Add("Geschw:", Format(dis_dir, "0.000") & scal)
+        dg2.Rows.Add("Geschw:", Format(mGeschw, "0.000") & scal)
     End Sub
 
     Sub CreateBack(ByVal Filename As String)
@@ -416,18 +416,18 @@ L0:     MsgBox("Can not Add Track " & vbCrLf & Err.Description)
         GR1.Plots(1).ClearData()
         GR1.Plots(0).ClearData()
 
-        Dim Zeit_X As Double, Daten As Double
+        Dim Weg_X As Double, Daten As Double
         Dim i As Integer
 
         For i = 0 To DG.Rows.Count - 2
             If Len(DG.Item(0, i).Value) > 1 Then
                 ' The x value is the running distance from column 8. Row 0 gets whatever column 8
                 ' already holds.
-                Zeit_X = MakeZahl(DG.Item(8, i).Value)
+                Weg_X = MakeZahl(DG.Item(8, i).Value)
                 Daten = MakeZahl(DG.Item(col, i).Value)
 
                 GR1.Plots(0).HistoryCapacity = i + 10
-                GR1.Plots(0).PlotXYAppend(Zeit_X, Daten)
+                GR1.Plots(0).PlotXYAppend(Weg_X, Daten)
 
             End If
         Next

@@ -545,8 +545,8 @@ Err_:
     End Sub
 
     Private Sub Calc3D()
-        Dim LatDif As Double
-        Dim LonDif As Double
+        Dim WegDif As Double
+        Dim HoehenDif As Double
         Dim AbsDist As Double
         Dim AbsDistTotal As Double
         ' Row 0 is skipped and keeps its column 11. In km mode column 4 is scaled to metres;
@@ -554,10 +554,10 @@ Err_:
         ' give sqrt(300² + 40²) = 302.65 m.
         For t As Integer = 0 To DG.Rows.Count - 2
             If t > 0 Then
-                If ss.Entfernung = "km" Then LatDif = MakeZahl(DG.Item(4, t).Value) * 1000
-                If ss.Entfernung <> "km" Then LatDif = MakeZahl(DG.Item(4, t).Value)
-                LonDif = MakeZahl(DG.Item(3, t).Value) - MakeZahl(DG.Item(3, t - 1).Value)
-                AbsDist = Sqrt((LatDif * LatDif) + (LonDif * LonDif))
+                If ss.Entfernung = "km" Then WegDif = MakeZahl(DG.Item(4, t).Value) * 1000
+                If ss.Entfernung <> "km" Then WegDif = MakeZahl(DG.Item(4, t).Value)
+                HoehenDif = MakeZahl(DG.Item(3, t).Value) - MakeZahl(DG.Item(3, t - 1).Value)
+                AbsDist = Sqrt((WegDif * WegDif) + (HoehenDif * HoehenDif))
                 AbsDistTotal = AbsDistTotal + AbsDist
                 If ss.Entfernung <> "km" Then DG.Item(11, t).Value = AbsDistTotal
                 ' Column 11 holds the running total, converted back to km when that unit is

@@ -15,18 +15,18 @@ Partial Public Class frmmain
 
             ' The four edges are read fresh on every call, so the result depends on the current
             ' zoom and pan. They are the map's own corners, from its local point 0, 0.
-            Dim gmapleft_lat = Me.GMap1.FromLocalToLatLng(0, 0).Lat
+            Dim gmaptop_lat = Me.GMap1.FromLocalToLatLng(0, 0).Lat
             Dim gmapbottom_lat = Me.GMap1.FromLocalToLatLng(0, Me.GMap1.Height).Lat
             Dim gmapleft_lon = Me.GMap1.FromLocalToLatLng(0, 0).Lng
             Dim gmapright_lon = Me.GMap1.FromLocalToLatLng(Me.GMap1.Width, Me.GMap1.Width).Lng
 
-            Debug.Print(gmapleft_lat & " " & gmapbottom_lat & " " & gmapright_lon & " " & gmapleft_lon)
+            Debug.Print(gmaptop_lat & " " & gmapbottom_lat & " " & gmapright_lon & " " & gmapleft_lon)
 
             ' Comparisons are strict, so a point exactly on an edge is never deleted. Rows with an
             ' empty latitude cell are skipped.
             For i = 0 To DG.Rows.Count - 1
                 If Len(DG.Item(1, i).Value) > 0 Then
-                    If Trackalyzer_Functions.MakeZahl(DG.Item(1, i).Value) < gmapleft_lat And Trackalyzer_Functions.MakeZahl(DG.Item(1, i).Value) > gmapbottom_lat And Trackalyzer_Functions.MakeZahl(DG.Item(2, i).Value) < gmapright_lon And Trackalyzer_Functions.MakeZahl(DG.Item(2, i).Value) > gmapleft_lon Then
+                    If Trackalyzer_Functions.MakeZahl(DG.Item(1, i).Value) < gmaptop_lat And Trackalyzer_Functions.MakeZahl(DG.Item(1, i).Value) > gmapbottom_lat And Trackalyzer_Functions.MakeZahl(DG.Item(2, i).Value) < gmapright_lon And Trackalyzer_Functions.MakeZahl(DG.Item(2, i).Value) > gmapleft_lon Then
                         ' Clearing column 10 is how a marker is removed. EndTrackEdit below
                         ' applies the change.
                         DG.Item(10, i).Value = ""
@@ -46,18 +46,18 @@ Partial Public Class frmmain
         Try
 
 
-            Dim gmapleft_lat = Me.GMap1.FromLocalToLatLng(0, 0).Lat
+            Dim gmaptop_lat = Me.GMap1.FromLocalToLatLng(0, 0).Lat
             Dim gmapbottom_lat = Me.GMap1.FromLocalToLatLng(0, Me.GMap1.Height).Lat
             Dim gmapleft_lon = Me.GMap1.FromLocalToLatLng(0, 0).Lng
             Dim gmapright_lon = Me.GMap1.FromLocalToLatLng(Me.GMap1.Width, Me.GMap1.Width).Lng
 
-            Debug.Print(gmapleft_lat & " " & gmapbottom_lat & " " & gmapright_lon & " " & gmapleft_lon)
+            Debug.Print(gmaptop_lat & " " & gmapbottom_lat & " " & gmapright_lon & " " & gmapleft_lon)
 
             ' This is the inverse of DelVisibleMarkers. A point lying exactly on an edge is kept
             ' here as well.
             For i = 0 To DG.Rows.Count - 1
                 If Len(DG.Item(1, i).Value) > 0 Then
-                    If Trackalyzer_Functions.MakeZahl(DG.Item(1, i).Value) > gmapleft_lat Or Trackalyzer_Functions.MakeZahl(DG.Item(1, i).Value) < gmapbottom_lat Or Trackalyzer_Functions.MakeZahl(DG.Item(2, i).Value) > gmapright_lon Or Trackalyzer_Functions.MakeZahl(DG.Item(2, i).Value) < gmapleft_lon Then
+                    If Trackalyzer_Functions.MakeZahl(DG.Item(1, i).Value) > gmaptop_lat Or Trackalyzer_Functions.MakeZahl(DG.Item(1, i).Value) < gmapbottom_lat Or Trackalyzer_Functions.MakeZahl(DG.Item(2, i).Value) > gmapright_lon Or Trackalyzer_Functions.MakeZahl(DG.Item(2, i).Value) < gmapleft_lon Then
                         DG.Item(10, i).Value = ""
                     End If
 

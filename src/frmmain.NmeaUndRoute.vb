@@ -59,8 +59,8 @@ Partial Public Class frmmain
     Public Sub ReadNMEA(ByVal zeilen As List(Of String))
         Dim nmeainhalt(12) As String
         Dim datum As String
-        Dim aktfile As String
-        Dim GPGGA As String
+        Dim uhrzeit As String
+        Dim hoehe As String
         Dim RAWLat As String
         Dim RAWLon As String
         Dim GGALAT As String
@@ -79,7 +79,7 @@ Partial Public Class frmmain
             If Trim(nmeainhalt(0)) = "$GPGGA" Then
                 ' GGA field 9 is the altitude. Val yields 0 for an empty or non-numeric field,
                 ' and the number is stored back as text.
-                GPGGA = Val(nmeainhalt(9))
+                hoehe = Val(nmeainhalt(9))
                 ' Latitude comes as ddmm.mmmm: two degree digits, then minutes. It is prefixed
                 ' with the N/S field, e.g. "4807.038" with "N" gives "N 48° 07.038", which
                 ' MakeGRADNORD then converts.
@@ -91,8 +91,8 @@ Partial Public Class frmmain
                 GGALon = MakeGRADWEst(RAWLon)
                 ' GGA time is hhmmss.ss. Only hh:mm:ss is kept, so the fractional seconds are
                 ' dropped.
-                aktfile = Mid(nmeainhalt(1), 1, 2) & ":" & Mid(nmeainhalt(1), 3, 2) & ":" & Mid(nmeainhalt(1), 5, 2)
-                DG.Rows.Add(datum & " " & aktfile, GGALAT, GGALon, GPGGA)
+                uhrzeit = Mid(nmeainhalt(1), 1, 2) & ":" & Mid(nmeainhalt(1), 3, 2) & ":" & Mid(nmeainhalt(1), 5, 2)
+                DG.Rows.Add(datum & " " & uhrzeit, GGALAT, GGALon, hoehe)
             End If
 
         Next

@@ -246,7 +246,7 @@ Partial Public Class frmmain
                 Debug.Print(System.IO.Directory.GetParent(foundFile).ToString)
                 ' Keeps the last path part, so "D:\Tracks\Urlaub" gives "Urlaub".
                 st2 = System.IO.Path.GetFileName(foundFile)
-                If Not st2 = "Allgemein" Then HauptordnerToolStripMenuItem.DropDownItems.Add(st2, Nothing, AddressOf ext2)
+                If Not st2 = "Allgemein" Then HauptordnerToolStripMenuItem.DropDownItems.Add(st2, Nothing, AddressOf Ordner_Click)
 
 
             Next
@@ -267,7 +267,7 @@ Partial Public Class frmmain
         End Try
     End Sub
 
-    Private Sub ext2(sender As Object, e As EventArgs)
+    Private Sub Ordner_Click(sender As Object, e As EventArgs)
         ' The sender is the menu item, and its ToString returns the item's text, which is the
         ' folder name.
         SetOrdner(sender.ToString)
