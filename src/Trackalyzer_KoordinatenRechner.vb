@@ -114,13 +114,9 @@ Module Trackalyzer_KoordinatenRechner
         Dim dist As Double
         Dim distkm As Double
         Dim bearing As Double
-        Dim DezimalCalbedexLongStart As Double
-        Dim DezimalCalbedexLongStop As Double
 
         a1 = Nstart * Math.PI / 180
-        DezimalCalbedexLongStart = Wstart * Math.PI / 180
         a2 = Nstop * Math.PI / 180
-        DezimalCalbedexLongStop = Wstop * Math.PI / 180
 
         SinB1 = Math.Sin(a1)
         SinB2 = Math.Sin(a2)
@@ -172,13 +168,9 @@ Module Trackalyzer_KoordinatenRechner
         Dim dist As Double
         Dim distkm As Double
         Dim bearing As Double
-        Dim DezimalCalbedexLongStart As Double
-        Dim DezimalCalbedexLongStop As Double
 
         a1 = Nstart * Math.PI / 180
-        DezimalCalbedexLongStart = Wstart * Math.PI / 180
         a2 = Nstop * Math.PI / 180
-        DezimalCalbedexLongStop = Wstop * Math.PI / 180
 
         SinB1 = Math.Sin(a1)
         SinB2 = Math.Sin(a2)

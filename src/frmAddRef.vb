@@ -9,7 +9,6 @@ Public Class frmAddRef
             Dim carbildIco As System.Drawing.Icon = New System.Drawing.Icon(Application.StartupPath & "\auto.ico")
             Dim fussbildIco As System.Drawing.Icon = New System.Drawing.Icon(Application.StartupPath & "\fuss.ico")
 
-            Dim xmlneu As New XmlDocument
             dg.Rows.Clear()
 
             Dim xml As New XmlDocument

@@ -143,7 +143,6 @@ Public Class frmAlbumView
         myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "bild.gif")))
         myImageList.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "select.gif")))
         TreeView1.ImageList = myImageList
-        Dim AUFNAHMEZEIT As String
         Dim Number As Integer
         Dim group_new As String
         Dim ELTEM As New List(Of String)

@@ -64,9 +64,6 @@ Public Class frmGPS
     End Sub
 
     Private Sub txtlog_TextChanged(sender As Object, e As EventArgs) Handles txtlog.TextChanged
-        Dim GNRMC As New NMEA.NMEAStandartSentence
-        Dim GPROP As New NMEA.NMEAProprietarySentence
-        Dim TRL As New List(Of TRDATA)
         Dim COL As Color = Color.White
 
         ' The whole log line is parsed as one sentence; its first comma field picks the handler

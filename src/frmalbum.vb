@@ -19,7 +19,7 @@ Public Class frmalbum
             Dim dname As String
             For Each dname In Directory.GetFiles(DataPfad)
                 If LCase(Path.GetExtension(dname)) = ".gpx" Then
-                    cmbfilter.Items.Add(Replace(Path.GetFileName(dname), "_", "_"))
+                    cmbfilter.Items.Add(Path.GetFileName(dname))
                 End If
 
             Next
@@ -29,7 +29,7 @@ Public Class frmalbum
 
                 FileOpen(1, Application.StartupPath & "\Gruppen.txt", OpenMode.Input)
                 While Not EOF(1)
-                    cmbfilter.Items.Add(Replace("00_" & LineInput(1) & ".gpx", "_", "_"))
+                    cmbfilter.Items.Add("00_" & LineInput(1) & ".gpx")
                 End While
                 FileClose(1)
             End If
@@ -146,7 +146,6 @@ Public Class frmalbum
             TOP_POI.Markers.Add(TOP_Marker)
         End If
 
-        Dim PICINFO As New gma.Drawing.ImageInfo.Info(PictureBox1.Image)
 
     End Sub
 
@@ -219,7 +218,7 @@ Public Class frmalbum
     End Sub
 
     Private Sub cmbfilter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbfilter.SelectedIndexChanged
-        LoadData(Replace(cmbfilter.Text, "_", "_"))
+        LoadData(cmbfilter.Text)
     End Sub
 
     ''' <summary>
@@ -388,7 +387,7 @@ Public Class frmalbum
     ''' </summary>
     Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         txtdesc.Text = Sonderzeichen(txtdesc.Text)
-        FileCopy(txtdatei.Text, DataPfad & "\" & "00_" & cmbGRUPPE.Text & "" & "+" & CleanUTF(txtdesc.Text) & "" & "#" & txtlat.Text & "_" & txtLNG.Text & ".jpg")
+        FileCopy(txtdatei.Text, DataPfad & "\" & "00_" & cmbGRUPPE.Text & "+" & CleanUTF(txtdesc.Text) & "#" & txtlat.Text & "_" & txtLNG.Text & ".jpg")
         ' Reloads with the filter entry of the chosen group.
         LoadData("00_" & cmbGRUPPE.Text & ".gpx")
         GBadd.Visible = False

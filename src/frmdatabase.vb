@@ -72,14 +72,13 @@ Public Class frmdatabase
     ''' </summary>
     Sub readDataBase(ByVal Filter As String, Optional ByVal IDtoDEL As String = "X")
         Try
-            Dim ID, lat, lon, desc, bilder, LFile, LName, LConv, LDate, Typ, distance, speed, cont, zeit As String
+            Dim ID, lat, lon, bilder, LFile, LName, LConv, LDate, Typ, distance, speed, zeit As String
             Dim m, a, f, r As Icon
             Trackalyzer_Values.FilterTyp = Filter
             m = New Icon(Application.StartupPath & "\schiff.ico")
             a = New Icon(Application.StartupPath & "\auto.ico")
             f = New Icon(Application.StartupPath & "\fuss.ico")
             r = New Icon(Application.StartupPath & "\rad.ico")
-            Dim xmlDoc As New Xml.XmlDocument
             dg.Rows.Clear()
             cmbADD.Visible = False
             cmdAb.Visible = False
@@ -244,9 +243,6 @@ Public Class frmdatabase
             SpEEd = txtspeed.Text
             ZEIT = txtzeit.Text
             Datei = txtDatei.Text
-            Dim fn, fc As String
-            fn = Teil2(frmmain.Text, "-")
-            fn = Replace(fn, " ", "")
             ' The GPX is written under the Datei name before the row exists, so the file is
             ' present when the database is saved.
             frmmain.SaveMarkedTrack(DataPfad & "\" & txtDatei.Text)
@@ -405,7 +401,7 @@ Public Class frmdatabase
         Try
             Suche = InputBox("Bitet Suchbegriff eingeben" & vbNewLine & vbNewLine & "Teil des Datums, Teil des Namens oder Teil der Beschreibung")
             Dim Treffer As Boolean = False
-            Dim ID, lat, lon, desc, bilder, LFile, LName, LConv, LDate, Typ, distance, speed, cont, zeit As String
+            Dim ID, lat, lon, bilder, LFile, LName, LConv, LDate, Typ, distance, speed, zeit As String
             Dim m, a, f, r As Icon
             ' "x" is neither "*" nor a type, so saving after a search shows the filter warning.
             Trackalyzer_Values.FilterTyp = "x"
@@ -413,7 +409,6 @@ Public Class frmdatabase
             a = New Icon(Application.StartupPath & "\auto.ico")
             f = New Icon(Application.StartupPath & "\fuss.ico")
             r = New Icon(Application.StartupPath & "\rad.ico")
-            Dim xmlDoc As New Xml.XmlDocument
             dg.Rows.Clear()
             cmbADD.Visible = False
             cmdAb.Visible = False
@@ -495,7 +490,6 @@ Public Class frmdatabase
             '############JPG mit passendem Namen suchen###############
             Dim s As String
             Dim latlon As String
-            Dim OneJPG As String
             Dim Lat, Lon, mUrl As String
             frmmain.FOD.Description = "Ordner auswählen in dem die HTML Datei gespeichert werden soll"
             Pfad = ""

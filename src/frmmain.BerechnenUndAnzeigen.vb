@@ -213,21 +213,14 @@ Partial Public Class frmmain
         Dim ppm As Markers.GMarkerGoogle
         Dim trkdata As New List(Of TRDATA)
         Dim tr As TRDATA
-        Dim track As GMap.NET.gpxType
-        Dim trk As GMap.NET.trkType
-        Dim trkseg As New GMap.NET.trksegType
-        Dim wpt As New GMap.NET.wptType
 
         Dim r1 As PointLatLng
         Dim Pointlist As New List(Of PointLatLng)
         Dim rt As GMapRoute
 
         Dim i As Integer
-        Dim route As New GMapOverlay("trktop")
         Dim p As PointLatLng
 
-        track = New GMap.NET.gpxType
-        trk = New GMap.NET.trkType
 
         r1 = New PointLatLng
 
@@ -298,19 +291,12 @@ L0:     MsgBox("Can not Add Track " & vbCrLf & Err.Description)
         Dim trMarker As Markers.GMarkerGoogle
         Dim trkdata As New List(Of TRDATA)
         Dim tr As TRDATA
-        Dim track As GMap.NET.gpxType
-        Dim trk As GMap.NET.trkType
-        Dim trkseg As New GMap.NET.trksegType
-        Dim wpt As New GMap.NET.wptType
         Dim r1 As PointLatLng
         Dim Pointlist As New List(Of PointLatLng)
         Dim i As Integer
-        Dim route As New GMapOverlay("trktop")
         Dim p As PointLatLng
         Dim ppm As Markers.GMarkerGoogle
 
-        track = New GMap.NET.gpxType
-        trk = New GMap.NET.trkType
         r1 = New PointLatLng
 
         TOP_MARKER.Markers.Clear()

@@ -299,8 +299,6 @@ Fehler:
         Dim zeile As String
         Dim i As Integer
         Dim lin As String
-        Dim zeil As String
-        Dim hä As String
         ' Any error goes to schei, which closes all FileOpen files. A cancelled dialog writes
         ' nothing.
         On Error GoTo schei
@@ -330,7 +328,7 @@ Fehler:
             Dim rtime As String = Replace(DG(0, i).Value, " ", "T")
 
             ' GPX needs dots as decimal separators, so commas from the grid are replaced.
-            lin = "<rtept lat='" & Replace(DG(1, i).Value, ",", ".") & "" & "' lon='" & Replace(DG(2, i).Value, ",", ".") & "'>"
+            lin = "<rtept lat='" & Replace(DG(1, i).Value, ",", ".") & "' lon='" & Replace(DG(2, i).Value, ",", ".") & "'>"
             Print(1, lin)
             lin = "</rtept >"
             Print(1, lin & vbCrLf)

@@ -1,6 +1,4 @@
 Imports System.Text
-Imports Trackalyzer_Values
-Imports Trackalyzer.PoiWriter
 Imports GMap.NET
 Imports GMap.NET.MapProviders
 Imports GMap.NET.WindowsForms

@@ -21,18 +21,6 @@ Namespace GMap.NET
         MousePositionAndCenter
     End Enum
 
-    Public Class gpxType
-    End Class
-
-    Public Class trkType
-    End Class
-
-    Public Class trksegType
-    End Class
-
-    Public Class wptType
-    End Class
-
 End Namespace
 
 Namespace GMap.NET.MapProviders

@@ -23,10 +23,6 @@ Namespace gma.Drawing.ImageInfo
             File.Delete(kopie)
         End Sub
 
-        Public Sub New(image As Image)
-            If image IsNot Nothing Then Read(image)
-        End Sub
-
         Private Sub Read(img As Image)
             For Each item As PropertyItem In img.PropertyItems
                 If item.Type = 2 AndAlso item.Value IsNot Nothing Then
