@@ -42,7 +42,7 @@ Public Class DatenbankTests
         Dim allgemein As String = Path.Combine(Daten, "Allgemein")
         Run(Sub()
                 File.Delete(Path.Combine(allgemein, "TrackDataBase.xml"))
-                ' J16: the first track through the database's toolbar, the second through the main menu.
+                ' The first track through the database's toolbar, the second through the main menu.
                 GpxLaden(GpxDatei("dbtour.gpx", 5))
                 Dim db As frmdatabase = Formen.frmdatabase
                 db.Show()
@@ -58,7 +58,7 @@ Public Class DatenbankTests
                 Assert.True(File.Exists(Path.Combine(allgemein, "0_dbtour.gpx")))
                 Assert.True(File.Exists(Path.Combine(allgemein, "01_zweite.gpx")))
                 Assert.Contains("<Name>zweite</Name>", File.ReadAllText(Path.Combine(allgemein, "TrackDataBase.xml")))
-                ' J17: filters, search, list as CSV, load, reference track.
+                ' Filters, search, list as CSV, load, reference track.
                 db.ToolStripButton4.PerformClick()
                 Assert.Equal(1, Tracks(db))
                 db.ToolStripButton11.PerformClick()
@@ -80,7 +80,7 @@ Public Class DatenbankTests
                 Assert.Equal("   REF:zweite", Main.txtref.Text)
                 Main.LöschenToolStripMenuItem.PerformClick()
                 Assert.Equal(0, Trackalyzer_Values.TOP_backs.Routes.Count)
-                ' J15: the reference track from the database's list.
+                ' The reference track from the database's list.
                 Main.LadenToolStripMenuItem.PerformClick()
                 Dim ref As frmAddRef = Formen.frmAddRef
                 Assert.Equal(2, ref.dg.Rows.Count - 1)
