@@ -359,15 +359,15 @@ L0:     MsgBox("Can not Add Track " & vbCrLf & Err.Description)
             Dim Daten As Double
             Dim Y As Integer
 
-            Dim abc As Date
+            Dim Zeitpunkt As Date
 
             For Y = 0 To DG.Rows.Count - 2
                 If Len(DG.Item(0, Y).Value) > 1 Then
 
-                    abc = CDate(DG.Item(0, Y).Value)
+                    Zeitpunkt = CDate(DG.Item(0, Y).Value)
                     ' The time is turned into a double so it can be used as the x value on the
                     ' date-time axis.
-                    Zeit_X = NationalInstruments.DataConverter.Convert(abc, GetType(Double))
+                    Zeit_X = NationalInstruments.DataConverter.Convert(Zeitpunkt, GetType(Double))
                     Daten = MakeZahl(DG.Item(col, Y).Value)
 
                     ' The capacity is kept ahead of the point count so that appending does not
