@@ -94,7 +94,7 @@ Public Class frmBilder
                     End If
                 End If
             Next
-            If MsgBox("Es wurden " & CStr(imgcount) & " Bilder dem Track zugeordnet" & vbNewLine & _
+            If MsgBox("Es wurden " & imgcount & " Bilder dem Track zugeordnet" & vbNewLine & _
                       "Der Track muss gespeichert werden und aus der Datenbank neu geladen werden, um die Änderungen wirksam zu machen" & vbNewLine & vbNewLine & _
                       "Soll der Track gespeichert werden?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 

@@ -522,7 +522,7 @@ Public Class frmdatabase
 
                         ' BILD_n and MAP_n share the counter, so each photo row pairs with its own
                         ' map snapshot.
-                        FileCopy(s, Pfad & "\BILD_" & CStr(Zaehler) & ".jpg")
+                        FileCopy(s, Pfad & "\BILD_" & Zaehler & ".jpg")
                         Print(1, "<a href='BILD_" & Zaehler & ".jpg'>  <img src='BILD_" & Zaehler & ".jpg'" & " heigh=400 width=400></a>" & vbCrLf)
                         Print(1, "</td><td>" & vbCrLf)
                         latlon = Teil1(Teil2(s, "#"), ".")
@@ -544,10 +544,10 @@ Public Class frmdatabase
                         ' of 400.
                         frmmain.GMap1.Width = 400
                         frmmain.GMap1.Height = 400
-                        frmmain.GMap1.ToImage.Save(IO.Path.Combine(Pfad, "MAP_" & CStr(Zaehler) & ".jpg"), Imaging.ImageFormat.Jpeg)
+                        frmmain.GMap1.ToImage.Save(IO.Path.Combine(Pfad, "MAP_" & Zaehler & ".jpg"), Imaging.ImageFormat.Jpeg)
 
 
-                        Print(1, "<a href='" & mUrl & "' target='new'><img src='MAP_" & CStr(Zaehler) & ".jpg'></a>" & vbCrLf)
+                        Print(1, "<a href='" & mUrl & "' target='new'><img src='MAP_" & Zaehler & ".jpg'></a>" & vbCrLf)
 
                         Print(1, "</td></tr>" & vbCrLf)
 
